@@ -1,0 +1,33 @@
+Imports SolidEdgeFramework
+Imports SolidEdgeFrameworkSupport
+
+Module TestText
+
+    Public Breite As Double
+
+    ''' <summary>
+    ''' Creates a temporary text box with the stored font and size, returns its width plus 0.0001
+    ''' formatted through UOM, saves its height as Höhe, then deletes the box.
+    ''' </summary>
+    Public Function TextFeldWidth(ByVal Text As String, ByVal objTxtbox As SolidEdgeFrameworkSupport.TextBox, ByVal objTxtboxs As SolidEdgeFrameworkSupport.TextBoxes, ByVal UOM As UnitsOfMeasure) As String
+        Dim Grad As Double
+
+        objTxtbox = objTxtboxs.Add(0, 0, 0)
+        objTxtbox.Layer = "Passmaß"
+        objTxtbox.Edit.Font = GetSchriftart()
+        ' CDbl follows the current culture, so the comma-decimal default is retried with a point
+        ' if it cannot be parsed.
+        Try
+            Grad = CDbl(GetSchriftgrad)
+        Catch ex As Exception
+            Grad = CDbl(Replace(GetSchriftgrad, ",", "."))
+        End Try
+        objTxtbox.Edit.TextSize = Grad
+        objTxtbox.Text = Text
+        objTxtbox.PlacementType = SolidEdgeFrameworkSupport.TextPlacementTypeConstants.seTextPlacementAnywhere
+        TextFeldWidth = CStr(UOM.FormatUnit(1, objTxtbox.Width + 0.0001))
+        SetHöhe(CStr(objTxtbox.Height))
+        objTxtbox.Delete()
+    End Function
+
+End Module

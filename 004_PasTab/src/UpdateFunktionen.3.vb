@@ -1,0 +1,543 @@
+Imports SolidEdgeFrameworkSupport
+Imports System.Runtime.InteropServices.Marshal
+Imports SolidEdgeFramework
+Imports SolidEdgeConstants
+Imports SolidEdgeDraft
+
+
+Partial Public Class UpdateFunktionen
+
+#Region "Fall 2"
+
+    ''' <summary>
+    ''' Rebuilds the fit table. It removes the old table text, reads the layout settings, writes one
+    ''' row per qualifying dimension, then restores the controls and layers.
+    ''' </summary>
+    Public Sub Fall_2()
+
+
+        ' The controls stay disabled until the end of the method, so nothing else can be started
+        ' while the table is rebuilt.
+        objToolBar.Enabled = False
+        objTabControl.Enabled = False
+        objButton.Enabled = False
+        ProgressBar1.Value = 0
+
+        ' The table layer stays hidden until every row is written and is shown again only at the
+        ' end.
+        objPassmaßLayer.Show = False
+
+        If objPassmaßLayer.IsEmpty = False Then
+            ' Prompts are turned off only for the deletes and turned back on right after the loop.
+            objApp.DisplayAlerts = False
+            ' Runs from Count down to 1 because each Delete shifts the indices of later items;
+            ' counting upward would skip the item that moves into the deleted slot and could run
+            ' past the shrunken Count.
+            For VariablenZaehler As Integer = objTxtboxs.Count To 1 Step -1
+                ' Only text boxes on the "Passmaß" layer are removed; all other text on the sheet
+                ' is kept.
+                If objTxtboxs.Item(VariablenZaehler).Layer = "Passmaß" Then
+                    objTxtboxs.Item(VariablenZaehler).Delete()
+                Else
+                End If
+            Next VariablenZaehler
+            objApp.DisplayAlerts = True
+        End If
+
+        Dim VarCount As Integer = objVars.Count
+        Dim Hoehe As Double
+        Dim YR As Double
+        Dim T1 As Double
+        Dim T2 As Double
+        Dim T3 As Double
+        Dim T4 As Double
+        Dim T5 As Double
+        Dim T6 As Double
+        Dim B1 As Double
+        Dim B2 As Double
+        Dim B3 As Double
+        Dim B4 As Double
+        Dim B5 As Double
+        Dim T_Wert_Update_String As String
+        Dim M_Z_BEREICH As String
+        Dim M_Z_BEREICH_ANFANG As String
+        Dim M_Z_BEREICH_ENDE As String
+        Dim M_Z_BEREICH_STRL As Integer
+        Dim M_Z_BEREICH_SEAS As String
+        Dim M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN As Double
+        Dim M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN As Double
+        Dim SEASZ As Double
+        Dim WORKUCON As String
+
+        ' Each setting is converted directly first. If that fails, the registry is read again and
+        ' converted with the decimal comma replaced by a dot. If the retry also fails, the
+        ' exception leaves the method before the controls are enabled again.
+        Try
+            Hoehe = Reg.GetHöhe()
+        Catch ex As Exception
+            Hoehe = Replace(Reg.GetHöhe(), ",", ".")
+        End Try
+        Try
+            T1 = Reg.GetT1()
+        Catch ex As Exception
+            T1 = Replace(Reg.GetT1(), ",", ".")
+        End Try
+        Try
+            T2 = Reg.GetT2()
+        Catch ex As Exception
+            T2 = Replace(Reg.GetT2(), ",", ".")
+        End Try
+        Try
+            T3 = Reg.GetT3()
+        Catch ex As Exception
+            T3 = Replace(Reg.GetT3(), ",", ".")
+        End Try
+        Try
+            T4 = Reg.GetT4()
+        Catch ex As Exception
+            T4 = Replace(Reg.GetT4(), ",", ".")
+        End Try
+        Try
+            T5 = Reg.GetT5()
+        Catch ex As Exception
+            T5 = Replace(Reg.GetT5(), ",", ".")
+        End Try
+        Try
+            T6 = Reg.GetT6()
+        Catch ex As Exception
+            T6 = Replace(Reg.GetT6(), ",", ".")
+        End Try
+        Try
+            B1 = Reg.GetB1()
+        Catch ex As Exception
+            B1 = Replace(Reg.GetB1(), ",", ".")
+        End Try
+        Try
+            B2 = Reg.GetB2()
+        Catch ex As Exception
+            B2 = Replace(Reg.GetB2(), ",", ".")
+        End Try
+        Try
+            B3 = Reg.GetB3()
+        Catch ex As Exception
+            B3 = Replace(Reg.GetB3(), ",", ".")
+        End Try
+        Try
+            B4 = Reg.GetB4()
+        Catch ex As Exception
+            B4 = Replace(Reg.GetB4(), ",", ".")
+        End Try
+        Try
+            B5 = Reg.GetB5()
+        Catch ex As Exception
+            B5 = Replace(Reg.GetB5(), ",", ".")
+        End Try
+
+        KopfFußZeile.Kopfzeile(UOM, objSheetSetup, objTxtboxs, objTxtbox)
+
+        ' The chosen position sets the row origin and direction. Position 1 starts one row height
+        ' above T1 and grows upward. Positions 2 and 3 start two row heights below T4 or T5,
+        ' measured from the sheet top, and grow downward. For any other value YR stays 0 and no
+        ' rows are written.
+        Select Case Reg.GetSelectPos()
+            Case 1
+                KopfFußZeile.Yr = T1
+                KopfFußZeile.Xr = T2
+                YR = KopfFußZeile.Yr + Hoehe
+            Case 2
+                KopfFußZeile.Yr = T4
+                KopfFußZeile.Xr = T3
+                YR = objSheetSetup.SheetHeight - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance, UnitString:=T4) - Hoehe
+                ' This assignment replaces the value computed on the line above. Example: sheet
+                ' height 0.297, T4 0.01 and Hoehe 0.005 give YR = 0.277.
+                YR = objSheetSetup.SheetHeight - T4 - (Hoehe * 2)
+            Case 3
+                KopfFußZeile.Yr = T5
+                KopfFußZeile.Xr = T6
+                YR = objSheetSetup.SheetHeight - T5 - (Hoehe * 2)
+            Case Else
+        End Select
+
+        ' The bar is set to the 1-based index, so it reaches Maximum on the last entry. An empty
+        ' collection leaves it at 0 and writes no rows.
+        ProgressBar1.Maximum = VarCount
+        objToolBar.Enabled = False
+        objTabControl.Enabled = False
+        objButton.Enabled = False
+        For VariablenZaehler As Integer = 1 To VarCount Step 1
+            ProgressBar1.Value = VariablenZaehler
+
+            ' Only entries whose type equals this value are treated as dimensions. Other entries
+            ' are skipped but still advance the progress bar.
+            If objVars.Item(VariablenZaehler).type = 488188096 Then
+                objDim = objVars.Item(VariablenZaehler)
+                ' Only dimensions with display type 9 or 3 get a table row.
+                If objDim.DisplayType = CType(9, SolidEdgeFrameworkSupport.DimDispTypeConstants) Or objDim.DisplayType = CType(3, SolidEdgeFrameworkSupport.DimDispTypeConstants) Then
+
+                    ' The formatted value loses its last two characters, so the text must end in a
+                    ' two-character suffix. Text shorter than two characters makes Left throw. The
+                    ' remainder is later passed to CDbl, so it must be numeric under the current
+                    ' culture.
+                    T_Wert_Update_String = UOM.FormatUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Dbus:=objDim.Value)
+                    M_Z_BEREICH_STRL = Len(T_Wert_Update_String)
+                    T_Wert_Update_String = Left(T_Wert_Update_String, M_Z_BEREICH_STRL - 2)
+                    ' The first column holds the nominal text followed by the tolerance symbol.
+                    WORKUCON = CStr(T_Wert_Update_String & " " & objDim.PrimaryToleranceSymbol)
+
+                    M_Z_BEREICH_ANFANG = objDim.PrimaryUpperTolerance
+                    M_Z_BEREICH_ENDE = objDim.PrimaryLowerTolerance
+
+                    ' For String, an empty value also compares equal to Nothing, so both a missing
+                    ' and an empty tolerance show as "-". These strings are taken before the
+                    ' tolerances are normalized below, so the table shows them as the dimension
+                    ' first held them.
+                    If M_Z_BEREICH_ANFANG = Nothing Then
+                        M_Z_BEREICH_ANFANG = "-"
+                    End If
+                    If M_Z_BEREICH_ENDE = Nothing Then
+                        M_Z_BEREICH_ENDE = "-"
+                    End If
+
+                    ' Upper over lower tolerance, as the two-line text for a half-height column.
+                    M_Z_BEREICH = M_Z_BEREICH_ANFANG & vbLf & M_Z_BEREICH_ENDE
+
+                    ' This writes the tolerance back into the dimension on the drawing, so running
+                    ' this method changes the drawing, not just the table. If the direct
+                    ' conversion fails, the value is retried with its decimal comma replaced by a
+                    ' dot.
+                    Try
+                        objDim.PrimaryUpperTolerance = CDbl(objDim.PrimaryUpperTolerance)
+                    Catch ex As Exception
+                        objDim.PrimaryUpperTolerance = CDbl(Replace(objDim.PrimaryUpperTolerance, ",", "."))
+                    End Try
+
+                    ' Both branches give nominal plus the signed upper tolerance. This value
+                    ' stands only if the tolerance text starts with none of "+", "-" or a digit;
+                    ' otherwise the checks below set it again.
+                    If objDim.PrimaryUpperTolerance < 0 Then
+                        M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN = CDbl(T_Wert_Update_String) - Math.Abs(CDbl(objDim.PrimaryUpperTolerance))
+                    Else
+                        M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN = CDbl(T_Wert_Update_String) + Math.Abs(CDbl(objDim.PrimaryUpperTolerance))
+                    End If
+
+                    Try
+                        objDim.PrimaryLowerTolerance = CDbl(objDim.PrimaryLowerTolerance)
+                    Catch ex As Exception
+                        objDim.PrimaryLowerTolerance = CDbl(Replace(objDim.PrimaryLowerTolerance, ",", "."))
+                    End Try
+
+                    ' Feld is read back after the numeric write, so the branch depends on how the
+                    ' dimension now renders the value. An unsigned upper value gets "+" written
+                    ' back onto the dimension. The next run therefore takes the "+" branch, with
+                    ' the same result. Example: nominal 25, upper 0.021 gives 25.021.
+                    Feld = objDim.PrimaryUpperTolerance
+
+                    If Left(Feld, 1) = "+" Then
+                        M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN = CDbl(T_Wert_Update_String) + CDbl(objDim.PrimaryUpperTolerance)
+                    End If
+
+                    If Left(Feld, 1) = "-" Then
+                        M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN = CDbl(T_Wert_Update_String) + CDbl(objDim.PrimaryUpperTolerance)
+                    End If
+
+                    If Left(Feld, 1) = "0" _
+                        Or Left(Feld, 1) = "1" _
+                        Or Left(Feld, 1) = "2" _
+                        Or Left(Feld, 1) = "3" _
+                        Or Left(Feld, 1) = "4" _
+                        Or Left(Feld, 1) = "5" _
+                        Or Left(Feld, 1) = "6" _
+                        Or Left(Feld, 1) = "7" _
+                        Or Left(Feld, 1) = "8" _
+                        Or Left(Feld, 1) = "9" Then
+
+                        M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN = CDbl(T_Wert_Update_String) + CDbl(objDim.PrimaryUpperTolerance)
+
+                        Dim KeepString As String
+                        KeepString = (objDim.PrimaryUpperTolerance.ToString)
+                        objDim.PrimaryUpperTolerance = "+" & (objDim.PrimaryUpperTolerance)
+                    End If
+
+                    ' A lower tolerance stored without a sign is read as negative: the limit is
+                    ' nominal minus the value and "-" is written back. Example: nominal 25, lower
+                    ' "0.013" gives 24.987, and the tolerance becomes "-0.013". A signed value is
+                    ' simply added, so "-0.013" also gives 24.987.
+                    Feld = objDim.PrimaryLowerTolerance
+
+                    If Left(Feld, 1) = "+" Then
+                        M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN = CDbl(T_Wert_Update_String) + CDbl(objDim.PrimaryLowerTolerance)
+                    End If
+
+                    If Left(Feld, 1) = "-" Then
+                        M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN = CDbl(T_Wert_Update_String) + CDbl(objDim.PrimaryLowerTolerance)
+                    End If
+
+                    ' If the lower text starts with none of "+", "-" or a digit, the lower limit
+                    ' is not set for this dimension. It keeps the value left by the previous
+                    ' dimension, or 0 for the first one.
+                    If Left(Feld, 1) = "0" _
+                        Or Left(Feld, 1) = "1" _
+                        Or Left(Feld, 1) = "2" _
+                        Or Left(Feld, 1) = "3" _
+                        Or Left(Feld, 1) = "4" _
+                        Or Left(Feld, 1) = "5" _
+                        Or Left(Feld, 1) = "6" _
+                        Or Left(Feld, 1) = "7" _
+                        Or Left(Feld, 1) = "8" _
+                        Or Left(Feld, 1) = "9" Then
+
+                        M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN = CDbl(T_Wert_Update_String) - CDbl(objDim.PrimaryLowerTolerance)
+                        objDim.PrimaryLowerTolerance = "-" & (objDim.PrimaryLowerTolerance)
+                    End If
+
+                    ' Upper limit over lower limit, as the two-line text for the limits column.
+                    M_Z_BEREICH_SEAS = M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN _
+                    & vbLf & M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN
+
+
+                    '1. 10_SIMPLE
+                    '2. 101_EXCLUDE_CENTER
+                    '3. BEREICH
+                    '4. 4EXCLUDE
+                    Select Case Reg.GetSelectPos()
+                        ' GetForm picks the columns. Each column starts at Xr plus the widths of
+                        ' the columns before it, and B1 to B5 are those widths. Two-line texts use
+                        ' TextHalbe and single values use TextNormal. Form 4 has no tolerance
+                        ' column, so the upper and lower limits sit at B1 and B1 + B3.
+                        Case 1
+                            'Toleranz
+                            Select Case Reg.GetForm()
+                                Case 0
+                                    'Simple
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    KopfFußZeile.TextHalbe _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), YR, M_Z_BEREICH, CStr(B2))
+                                    ' Rows move up here because position 1 builds the table upward
+                                    ' from its base.
+                                    YR = YR + Hoehe
+                                Case 1
+                                    'EXCL_CENTER
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    KopfFußZeile.TextHalbe _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), YR, M_Z_BEREICH_SEAS, CStr(B5))
+                                    YR = YR + Hoehe
+                                Case 2
+                                    'Bereich
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    KopfFußZeile.TextHalbe _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), YR, M_Z_BEREICH, CStr(B2))
+                                    KopfFußZeile.TextHalbe _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B2), YR, M_Z_BEREICH_SEAS, CStr(B5))
+                                    YR = YR + Hoehe
+                                Case 3
+                                    'Exclude
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    KopfFußZeile.TextHalbe _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), YR, M_Z_BEREICH, CStr(B2))
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B2), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN), CStr(B3))
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B2) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B3), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN), CStr(B4))
+                                    YR = YR + Hoehe
+                                Case 4
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN), CStr(B3))
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B3), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN), CStr(B4))
+                                    YR = YR + Hoehe
+                            End Select
+
+                        Case 2
+                            'Toleranz mit Wert
+                            'Simple
+                            Select Case Reg.GetForm()
+                                Case 0
+                                    'Simple
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    KopfFußZeile.TextHalbe _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), YR, M_Z_BEREICH, CStr(B2))
+                                    ' Positions 2 and 3 start at the top of the table and move
+                                    ' down one row height per dimension.
+                                    YR = YR - Hoehe
+                                Case 1
+                                    'EXCL_CENTER
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    KopfFußZeile.TextHalbe _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), YR, M_Z_BEREICH_SEAS, CStr(B5))
+                                    YR = YR - Hoehe
+                                Case 2
+                                    'Bereich
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    KopfFußZeile.TextHalbe _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), YR, M_Z_BEREICH, CStr(B2))
+                                    KopfFußZeile.TextHalbe _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B2), YR, M_Z_BEREICH_SEAS, CStr(B5))
+                                    YR = YR - Hoehe
+                                Case 3
+                                    'Exclude
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    KopfFußZeile.TextHalbe _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), YR, M_Z_BEREICH, CStr(B2))
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B2), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN), CStr(B3))
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B2) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B3), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN), CStr(B4))
+                                    YR = YR - Hoehe
+                                Case 4
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN), CStr(B3))
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B3), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN), CStr(B4))
+                                    YR = YR - Hoehe
+                            End Select
+
+                        Case 3
+                            'Bereich
+                            '1. 033_BEREICH_EXCLUDE
+                            '2. 034_Bereich_SPLIT
+                            '3. 35_BEREICH_SPLÌT_EXCL_CENTER
+
+
+                            Select Case Reg.GetForm()
+                                ' Position 3 measures from the right edge: X is the sheet width
+                                ' minus T6 minus the widths of every column used by this form. The
+                                ' last column then ends T6 from the right edge. Example, all in
+                                ' one unit: width 420, T6 10, B1 30, B2 20 give X = 360, and the
+                                ' row ends at 410.
+                                Case 0
+                                    'Simple
+                                    SEASZ = (objSheetSetup.SheetWidth) - (T6) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B2)
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ, YR, WORKUCON, CStr(B1))
+                                    KopfFußZeile.TextHalbe _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), YR, M_Z_BEREICH, CStr(B2))
+                                    YR = YR - Hoehe
+                                Case 1
+                                    'EXCL_CENTER
+                                    SEASZ = (objSheetSetup.SheetWidth) - (T6) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B5)
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ, YR, WORKUCON, CStr(B1))
+                                    KopfFußZeile.TextHalbe _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), YR, M_Z_BEREICH_SEAS, CStr(B5))
+                                    YR = YR - Hoehe
+                                Case 2
+                                    'Bereich
+                                    SEASZ = (objSheetSetup.SheetWidth) - (T6) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B2) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B5)
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ, YR, WORKUCON, CStr(B1))
+                                    KopfFußZeile.TextHalbe _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), YR, M_Z_BEREICH, CStr(B2))
+                                    KopfFußZeile.TextHalbe _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B2), YR, M_Z_BEREICH_SEAS, CStr(B5))
+                                    YR = YR - Hoehe
+                                Case 3
+                                    'Exclude
+                                    SEASZ = (objSheetSetup.SheetWidth) - (T6) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B2) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B3) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B4)
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ, YR, WORKUCON, CStr(B1))
+                                    KopfFußZeile.TextHalbe _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), YR, M_Z_BEREICH, CStr(B2))
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B2), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN), CStr(B3))
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B2) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B3), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN), CStr(B4))
+                                    YR = YR - Hoehe
+                                Case 4
+                                    SEASZ = (objSheetSetup.SheetWidth) - (T6) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B3) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B4)
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ, YR, WORKUCON, CStr(B1))
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN), CStr(B3))
+                                    KopfFußZeile.TextNormal _
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B3), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN), CStr(B4))
+                                    YR = YR - Hoehe
+                            End Select
+
+                        Case Else
+                    End Select
+
+                End If
+            End If
+        Next VariablenZaehler
+        ' This runs only if every row was written without an exception. It re-enables the
+        ' controls, shows the table layer again and reactivates the layer that was active before.
+        ProgressBar1.Value = 0
+        objToolBar.Enabled = True
+        objTabControl.Enabled = True
+        objButton.Enabled = True
+        objPassmaßLayer.Show = True
+        objLayerOld.Activate()
+        ObjReset()
+    End Sub
+
+#End Region
+
+End Class
