@@ -23,6 +23,5 @@ namespace SolidEdgeFramework
     /// arguments.
     /// </summary>
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void ISENewFileUIEvents_OnNewFileUIEventHandler([InAttribute()] DocumentTypeConstants DocumentType, [MarshalAs(UnmanagedType.BStr)] out string Filename, [MarshalAs(UnmanagedType.BStr)] out string AppendToTitle);
 }

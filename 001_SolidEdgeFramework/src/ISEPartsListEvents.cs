@@ -21,6 +21,5 @@ namespace SolidEdgeFramework
     }
     
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void ISEPartsListEvents_AfterUpdateEventHandler([InAttribute()] [MarshalAs(UnmanagedType.IDispatch)] object PartsList);
 }

@@ -24,6 +24,5 @@ namespace SolidEdgeFramework
     }
     
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void ISEShortCutMenuEvents_BuildMenuEventHandler([InAttribute()] [MarshalAs(UnmanagedType.BStr)] string EnvCatID, [InAttribute()] ShortCutMenuContextConstants Context, [InAttribute()] [MarshalAs(UnmanagedType.IDispatch)] object pGraphicDispatch, out Array MenuStrings, out Array CommandIDs);
 }

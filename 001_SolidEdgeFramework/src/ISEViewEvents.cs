@@ -27,14 +27,11 @@ namespace SolidEdgeFramework
     }
     
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void ISEViewEvents_ChangedEventHandler();
     
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void ISEViewEvents_DestroyedEventHandler();
     
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void ISEViewEvents_StyleChangedEventHandler();
 }

@@ -30,18 +30,14 @@ namespace SolidEdgeFramework
     }
     
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void ISEhDCDisplayEvents_BeginDisplayEventHandler();
     
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void ISEhDCDisplayEvents_BeginhDCMainDisplayEventHandler([InAttribute()] int hDC, [InAttribute()] ref double ModelToDC, [InAttribute()] ref int Rect);
     
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void ISEhDCDisplayEvents_EndDisplayEventHandler();
     
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
     public delegate void ISEhDCDisplayEvents_EndhDCMainDisplayEventHandler([InAttribute()] int hDC, [InAttribute()] ref double ModelToDC, [InAttribute()] ref int Rect);
 }

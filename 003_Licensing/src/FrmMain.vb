@@ -173,7 +173,7 @@ Public Class FrmMain
 
     Public Sub Lizenzmodel_1()
         CheckBoxOptionenAus()
-        Dim NewLine As Char = Environment.NewLine
+        Dim NewLine As Char = vbCr
         Dim LicInfo As String = txtKey.Text
         Dim LicInfoList() As String = LicInfo.Split(NewLine)
 
@@ -269,7 +269,7 @@ Public Class FrmMain
         End If
     End Sub
     Public Sub Lizenzmodel()
-        Dim NewLine As Char = Environment.NewLine
+        Dim NewLine As Char = vbCr
         Dim LicInfo As String = txtKey.Text
         Dim LicInfoList() As String = LicInfo.Split(NewLine)
 
