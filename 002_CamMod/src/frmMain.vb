@@ -51,7 +51,7 @@ Public Class frmMain
     ''' </summary>
     <STAThread()> _
     Public Shared Sub Main()
-        Application.Run(New frmMain())
+        Application.Run(DefInstance)
     End Sub
 
 #Region "Code-Bereich"
@@ -642,10 +642,7 @@ Public Class frmMain
 #End Region
 
 #Region "Listview"
-    ''' <summary>
-    ''' There is no Handles clause, so this only runs when attached with AddHandler.
-    ''' </summary>
-    Private Sub ListView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ListView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListViewEx1.MouseDown
         If ListViewEx1.Items.Count() > 0 Then
             Dim objListView As New ListView
             objListView = sender
@@ -702,10 +699,7 @@ Public Class frmMain
 
     End Sub
 
-    ''' <summary>
-    ''' There is no Handles clause, so this only runs when attached with AddHandler.
-    ''' </summary>
-    Private Sub ListView1_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs)
+    Private Sub ListView1_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles ListViewEx1.ItemCheck
 
         ' ItemCheck is raised before the state changes, so Checked still holds the old value; that
         ' is why the colours look inverted.

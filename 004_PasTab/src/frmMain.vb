@@ -14,6 +14,7 @@ Public Class frmMain
     Private hWndDesk As Integer
     Private Declare Function GetDC Lib "user32" (ByVal hwnd As Integer) As Integer
     Private hDCDesk As Integer
+    Private logPix As Integer
     Private Declare Function GetDeviceCaps Lib "gdi32" (ByVal hdc As Integer, ByVal nIndex As Integer) As Integer
     ''' <summary>
     ''' GetDeviceCaps index for horizontal logical pixels per inch; frmMain_Load uses the result to

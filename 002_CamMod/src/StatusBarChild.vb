@@ -1,9 +1,9 @@
 Imports System.Windows.Forms
-Public Class ComboBoxChild
+Public Class StatusBarChild
 
     Public ChildObject
 
-    Public ComboBox As ComboBox
+    Public ComboBox As StatusBar
     Public Panel As Integer
     Public Margin As Integer
 
@@ -36,7 +36,7 @@ Public Class ComboBoxChild
         End With
     End Sub
 
-    Sub New(ByRef obj As Object, ByRef sb As ComboBox, Optional ByRef intPanelNumber As Integer = 0, Optional ByVal intMargin As Integer = 2)
+    Sub New(ByRef obj As Object, ByRef sb As StatusBar, Optional ByRef intPanelNumber As Integer = 0, Optional ByVal intMargin As Integer = 2)
         '  Hold the child object (the control)..
         ChildObject = obj
         '  Hold the other stuff...
