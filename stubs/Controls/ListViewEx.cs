@@ -42,6 +42,15 @@ namespace ListViewEx
         public event SubItemEventHandler SubItemClicked;
         public event SubItemEndEditingEventHandler SubItemEndEditing;
 
+        // As the native list view does, a right click focuses the row under the mouse before
+        // MouseDown is raised.
+        protected override void OnMouseDown(MouseEventArgs e)
+        {
+            ListViewItem item = GetItemAt(e.X, e.Y);
+            if (e.Button == MouseButtons.Right && item != null) FocusedItem = item;
+            base.OnMouseDown(e);
+        }
+
         protected override void OnMouseUp(MouseEventArgs e)
         {
             base.OnMouseUp(e);

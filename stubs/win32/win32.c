@@ -1,6 +1,6 @@
 /* Stand-in for the Windows API functions (user32, gdi32) that the tools' Declare lines call,
  * answered from X. Mono's dllmap (the programs' App.config) sends those Declare lines here.
- * Under Mono a control's Handle is its X client window; a form's parent is its top-level window. */
+ * Under Mono a control's Handle is its X client window; a form's place is its top-level frame's. */
 #include <X11/Xlib.h>
 #include <X11/Xutil.h>
 #include <stdlib.h>
@@ -20,19 +20,28 @@ static Display *display(void)
     return dpy;
 }
 
-/* The top-level window of w: the first window up the tree that carries a title. */
-static Window toplevel(Window w, char **title)
+/* The window above w in the tree, or 0 at the root. */
+static Window parent_of(Window w)
 {
-    Display *dpy = display();
     Window root, parent, *children;
     unsigned int n;
+    if (!XQueryTree(display(), w, &root, &parent, &children, &n)) return 0;
+    if (children) XFree(children);
+    return parent == root ? 0 : parent;
+}
+
+/* The title of w's top-level window: the first window up the tree that carries one. */
+static void title_of(Window w, char **title)
+{
     *title = NULL;
-    while (w && !XFetchName(dpy, w, title)) {
-        if (!XQueryTree(dpy, w, &root, &parent, &children, &n)) return 0;
-        if (children) XFree(children);
-        if (parent == root) return w;
-        w = parent;
-    }
+    while (w && !XFetchName(display(), w, title)) w = parent_of(w);
+}
+
+/* The top-level frame of w: its ancestor just below the root (the window manager's frame). */
+static Window frame_of(Window w)
+{
+    Window up;
+    while (w && (up = parent_of(w))) w = up;
     return w;
 }
 
@@ -55,7 +64,7 @@ int GetWindowTextA(int hwnd, char *text, int max)
     char *title;
     int len = 0;
     if (!display() || max <= 0) return 0;
-    toplevel((Window)(unsigned int)hwnd, &title);
+    title_of((Window)(unsigned int)hwnd, &title);
     if (title) {
         len = (int)strlen(title);
         if (len > max - 1) len = max - 1;
@@ -71,7 +80,7 @@ int GetWindowTextLengthA(int hwnd)
     char *title;
     int len = 0;
     if (!display()) return 0;
-    toplevel((Window)(unsigned int)hwnd, &title);
+    title_of((Window)(unsigned int)hwnd, &title);
     if (title) { len = (int)strlen(title); XFree(title); }
     return len;
 }
@@ -88,11 +97,9 @@ int GetWindowPlacement(int hwnd, WINDOWPLACEMENT *wp)
     Display *dpy = display();
     XWindowAttributes a;
     Window top, child;
-    char *title;
     int x, y;
     if (!dpy) return 0;
-    top = toplevel((Window)(unsigned int)hwnd, &title);
-    if (title) XFree(title);
+    top = frame_of((Window)(unsigned int)hwnd);
     if (!top || !XGetWindowAttributes(dpy, top, &a)) return 0;
     XTranslateCoordinates(dpy, top, DefaultRootWindow(dpy), 0, 0, &x, &y, &child);
     wp->length = sizeof(WINDOWPLACEMENT);
