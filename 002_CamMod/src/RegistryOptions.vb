@@ -2,14 +2,15 @@ Imports Microsoft.Win32
 
 ''' <summary>
 ''' All settings are values under HKCU\SOFTWARE\SE_Tools_100\CamMod (Eigenschaften.SEPfad). Each
-''' accessor opens that key writable, reads or writes one value and closes it; GetOption creates
-''' the key with its defaults when it is missing.
+''' accessor opens that key writable, reads or writes one value and closes it; GetOption writes
+''' the defaults when the key or its settings are missing (the licence utility may have made the
+''' key for the licence values alone).
 ''' </summary>
 Module RegistryOptions
     Public Sub GetOption()
         Dim objRegistry As Microsoft.Win32.RegistryKey
         objRegistry = Registry.CurrentUser.OpenSubKey(Eigenschaften.SEPfad, True)
-        If objRegistry Is Nothing Then Call SetDefault()
+        If objRegistry Is Nothing OrElse objRegistry.GetValue("PosX") Is Nothing Then Call SetDefault()
     End Sub
 
     Public Sub SetDefault()

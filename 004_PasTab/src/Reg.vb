@@ -15,14 +15,14 @@ Imports Microsoft.Win32
 ''' </summary>
 Module Reg
     ''' <summary>
-    ''' Writes defaults only when the whole key is missing. If the key exists but lacks some values,
-    ''' they are not filled in.
+    ''' Writes defaults when the key or its settings are missing; the licence utility may have made
+    ''' the key for the licence values alone.
     ''' </summary>
     Public Sub GetOption()
         Dim objRegistry As Microsoft.Win32.RegistryKey
         ' Nothing here means no settings have been saved yet for this user.
         objRegistry = Registry.CurrentUser.OpenSubKey("SOFTWARE\SE_Tools_100\PasTab", True)
-        If objRegistry Is Nothing Then Call SetDefault()
+        If objRegistry Is Nothing OrElse objRegistry.GetValue("T1") Is Nothing Then Call SetDefault()
     End Sub
 
     ''' <summary>
