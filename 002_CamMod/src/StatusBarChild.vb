@@ -21,7 +21,7 @@ Public Class StatusBarChild
 
     Sub Resize()
         Dim R As RECT
-        ' SB_GETRECT fills R with the rectangle of panel number Panel, in the combo box's client
+        ' SB_GETRECT fills R with the rectangle of panel number Panel, in the status bar's client
         ' coordinates.
         SendMessage(ComboBox.Handle.ToInt32, SB_GETRECT, Panel, R)
         ' ChildObject is untyped, so these members are bound late and it must expose Left, Top,
@@ -43,7 +43,7 @@ Public Class StatusBarChild
         ComboBox = sb
         Panel = intPanelNumber
         Margin = intMargin
-        '  Now set the control's parent to the combo box
+        '  Now set the control's parent to the status bar
         ChildObject.Parent = ComboBox
         '  Resize it to fit within the panel.
         Resize()
