@@ -56,6 +56,25 @@ Public Class CamModTests
         Assert.Equal(210, frm.Left)
         Assert.Equal(120, frm.Top)
         Assert.NotNull(frm.app)
+        Assert.Same(frm.StatusBar1, frm.ProgressBar1.Parent)
+        Assert.Equal(frm.StatusBar1.ClientSize.Width - 4, frm.ProgressBar1.Width)
+    End Sub
+
+    <Fact>
+    Public Sub SaveDialogOpensWithItsStoredChoices()
+        CamMod.RegistryOptions.GetOption()
+        CamMod.RegistryOptions.SetTyp(3)
+        CamMod.RegistryOptions.SetSaveAs(2)
+        CamMod.RegistryOptions.SetAusgabeordner(False)
+        CamMod.RegistryOptions.SetAOPfad(Host.Ordner)
+        Dim Dialog As New CamMod.frmSaveAs
+        Rufe(Dialog, "frmSaveAs_Load", Dialog, EventArgs.Empty)
+        Assert.True(Dialog.RadioButton4.Checked)
+        Assert.Equal("_Mix", Lies(Dialog, "TypTXT"))
+        Assert.Equal("Save as IGES-Dokument (*.igs)", Dialog.Text)
+        Assert.False(Dialog.RichTextBox1.Visible)
+        Assert.Equal(Host.Ordner, Dialog.TextBox1.Text)
+        Assert.True(Dialog.Button4.Enabled)
     End Sub
 
     <Fact>
