@@ -96,14 +96,33 @@ Public Class CamModTests
                         "Dimension|A|0.01|9|H7|,|",
                         "Dimension|B|0.01|9|g6| +,05|--,02",
                         "Dimension|C|0.01|2||0,2|-0,1",
-                        "Dimension|R|0.01|1|H7||")
-        Assert.Equal(4, frm.ListViewEx1.Items.Count)
+                        "Dimension|R|0.01|1|H7||",
+                        "Dimension|D|0.01|2||0.1|0.05",
+                        "Dimension|E|0.01|2|||")
+        Assert.Equal(6, frm.ListViewEx1.Items.Count)
         Assert.Equal("A|10|H7|+0,000|-0,000|10|Höchstmaß", Zeile(frm, 0))
         Assert.Equal("B|10|g6|+0,05|-0,02|10,05|Höchstmaß", Zeile(frm, 1))
         Assert.Equal("C|10||+0,2|-0,1|10,2|Höchstmaß", Zeile(frm, 2))
         Assert.Equal("R|10|H7|||10|Höchstmaß", Zeile(frm, 3))
         Assert.Equal(Color.Red, frm.ListViewEx1.Items(3).ForeColor)
         Assert.False(frm.ListViewEx1.Items(3).Font.Bold)
+        ' A tolerance written with a point is read as a decimal, and an empty one as 0.
+        Assert.Equal("D|10||+0,1|-0,05|10,1|Höchstmaß", Zeile(frm, 4))
+        Assert.Equal("E|10||+0|-0|10|Höchstmaß", Zeile(frm, 5))
+    End Sub
+
+    ' Under a culture with the decimal point the placeholders take the point, and a tolerance
+    ' written with a comma is read as a decimal.
+    <Fact>
+    Public Sub CleaningFollowsADecimalPointCulture()
+        Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Dim frm = Suche("Dimension|A|0.01|9|H7|,|", "Dimension|C|0.01|2||0,2|-0,1")
+            Assert.Equal("A|10|H7|+0.000|-0.000|10|Höchstmaß", Zeile(frm, 0))
+            Assert.Equal("C|10||+0.2|-0.1|10.2|Höchstmaß", Zeile(frm, 1))
+        Finally
+            Globalization.CultureInfo.DefaultThreadCurrentCulture = Nothing
+        End Try
     End Sub
 
     <Fact>
@@ -112,6 +131,7 @@ Public Class CamModTests
         Assert.Equal("25,0105", CamMod.Rechenoptionen.Mittelmaß("25", "+0,021", "0"))
         Assert.Equal("119,95", CamMod.Rechenoptionen.Kleinstmaß("120", "-0,05"))
         Assert.Equal("40", CamMod.Rechenoptionen.Mittelmaß("40", "", ""))
+        Assert.Equal("25,021", CamMod.Rechenoptionen.Höchstmaß("25", "+0.021"))
     End Sub
 
     <Fact>

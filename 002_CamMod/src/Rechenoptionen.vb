@@ -6,9 +6,9 @@ Module Rechenoptionen
     Private Function Zahl(ByVal Text As String) As Double
         If Text = "" Then Return 0
         Try
-            Zahl = CDbl(Text)
+            Zahl = Double.Parse(Text, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            Zahl = CDbl(Replace(Text, ",", "."))
+            Zahl = Val(Replace(Text, ",", "."))
         End Try
     End Function
 

@@ -11,6 +11,7 @@ Module RegistryOptions
         Dim objRegistry As Microsoft.Win32.RegistryKey
         objRegistry = Registry.CurrentUser.OpenSubKey(Eigenschaften.SEPfad, True)
         If objRegistry Is Nothing OrElse objRegistry.GetValue("PosX") Is Nothing Then Call SetDefault()
+        If Not objRegistry Is Nothing Then objRegistry.Close()
     End Sub
 
     Public Sub SetDefault()

@@ -38,18 +38,18 @@ Public Class UpdateFunktionen
                 If objVars.Item(x).DisplayType = CType(2, SolidEdgeFrameworkSupport.DimDispTypeConstants) Then
                     objDim = objVars.Item(x)
                     Try
-                        ' Passing the tolerance through CDbl writes it back as a number. If the
-                        ' text does not parse, the Catch retries with commas turned into dots. If
-                        ' that also fails, the exception leaves the Catch and ends the whole
-                        ' method, so no later dimension is cleaned and AddVar is not called.
-                        objDim.PrimaryUpperTolerance = CDbl(objDim.PrimaryUpperTolerance)
+                        ' The tolerance is written back as a number. Text that is no number under
+                        ' the current culture (no group marks taken) is read by Val with its commas
+                        ' turned into dots, so either decimal separator reads as one and an empty
+                        ' tolerance reads as 0.
+                        objDim.PrimaryUpperTolerance = Double.Parse(objDim.PrimaryUpperTolerance, Globalization.NumberStyles.Float)
                     Catch ex As Exception
-                        objDim.PrimaryUpperTolerance = CDbl(Replace(objDim.PrimaryUpperTolerance, ",", "."))
+                        objDim.PrimaryUpperTolerance = Val(Replace(objDim.PrimaryUpperTolerance, ",", "."))
                     End Try
                     Try
-                        objDim.PrimaryLowerTolerance = CDbl(objDim.PrimaryLowerTolerance)
+                        objDim.PrimaryLowerTolerance = Double.Parse(objDim.PrimaryLowerTolerance, Globalization.NumberStyles.Float)
                     Catch ex As Exception
-                        objDim.PrimaryLowerTolerance = CDbl(Replace(objDim.PrimaryLowerTolerance, ",", "."))
+                        objDim.PrimaryLowerTolerance = Val(Replace(objDim.PrimaryLowerTolerance, ",", "."))
                     End Try
 
                     test = objDim.PrimaryUpperTolerance
@@ -73,15 +73,15 @@ Public Class UpdateFunktionen
         For x = 1 To objVars.Count
             If objVars.Item(x).type <> 1984425411 Then
                 ' The second pass also covers DisplayType 9, which the first pass does not touch.
-                ' Type 9 tolerances get the placeholder and prefix rules below, but no CDbl round
+                ' Type 9 tolerances get the placeholder and prefix rules below, but no number round
                 ' trip and no added sign.
                 If objVars.Item(x).DisplayType = CType(2, SolidEdgeFrameworkSupport.DimDispTypeConstants) Or _
                 objVars.Item(x).DisplayType = CType(9, SolidEdgeFrameworkSupport.DimDispTypeConstants) Then
                     Try
-                        ' CDbl("0,000") serves only as a probe of the current culture. If it
+                        ' Parsing "0,000" serves only as a probe of the current culture. If it
                         ' throws, the Catch branch writes the same placeholder with a dot instead
                         ' of a comma. The same probe recurs before every rule below.
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         ' Only exact matches are replaced. An empty tolerance becomes "+0,000" for
                         ' upper and "-0,000" for lower. Text such as "0," is not matched.
                         If objVars.Item(x).PrimaryUpperTolerance = "" Then objVars.Item(x).PrimaryUpperTolerance = "+0,000"
@@ -90,91 +90,91 @@ Public Class UpdateFunktionen
                     End Try
 
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If objVars.Item(x).PrimaryLowerTolerance = "" Then objVars.Item(x).PrimaryLowerTolerance = "-0,000"
                     Catch ex As Exception
                         If objVars.Item(x).PrimaryLowerTolerance = "" Then objVars.Item(x).PrimaryLowerTolerance = "-0.000"
                     End Try
 
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If objVars.Item(x).PrimaryUpperTolerance = "," Then objVars.Item(x).PrimaryUpperTolerance = "+0,000"
                     Catch ex As Exception
                         If objVars.Item(x).PrimaryUpperTolerance = "," Then objVars.Item(x).PrimaryUpperTolerance = "+0.000"
                     End Try
 
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If objVars.Item(x).PrimaryLowerTolerance = "," Then objVars.Item(x).PrimaryLowerTolerance = "-0,000"
                     Catch ex As Exception
                         If objVars.Item(x).PrimaryLowerTolerance = "," Then objVars.Item(x).PrimaryLowerTolerance = "-0.000"
                     End Try
 
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If objVars.Item(x).PrimaryUpperTolerance = "." Then objVars.Item(x).PrimaryUpperTolerance = "+0,000"
                     Catch ex As Exception
                         If objVars.Item(x).PrimaryUpperTolerance = "." Then objVars.Item(x).PrimaryUpperTolerance = "+0.000"
                     End Try
 
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If objVars.Item(x).PrimaryLowerTolerance = "." Then objVars.Item(x).PrimaryLowerTolerance = "-0,000"
                     Catch ex As Exception
                         If objVars.Item(x).PrimaryLowerTolerance = "." Then objVars.Item(x).PrimaryLowerTolerance = "-0.000"
                     End Try
 
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If objVars.Item(x).PrimaryUpperTolerance = ";" Then objVars.Item(x).PrimaryUpperTolerance = "+0,000"
                     Catch ex As Exception
                         If objVars.Item(x).PrimaryUpperTolerance = ";" Then objVars.Item(x).PrimaryUpperTolerance = "+0.000"
                     End Try
 
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If objVars.Item(x).PrimaryLowerTolerance = ";" Then objVars.Item(x).PrimaryLowerTolerance = "-0,000"
                     Catch ex As Exception
                         If objVars.Item(x).PrimaryLowerTolerance = ";" Then objVars.Item(x).PrimaryLowerTolerance = "-0.000"
                     End Try
 
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If objVars.Item(x).PrimaryUpperTolerance = ".." Then objVars.Item(x).PrimaryUpperTolerance = "+0,000"
                     Catch ex As Exception
                         If objVars.Item(x).PrimaryUpperTolerance = ".." Then objVars.Item(x).PrimaryUpperTolerance = "+0.000"
                     End Try
 
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If objVars.Item(x).PrimaryLowerTolerance = ".." Then objVars.Item(x).PrimaryLowerTolerance = "-0,000"
                     Catch ex As Exception
                         If objVars.Item(x).PrimaryLowerTolerance = ".." Then objVars.Item(x).PrimaryLowerTolerance = "-0.000"
                     End Try
 
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If objVars.Item(x).PrimaryUpperTolerance = ",," Then objVars.Item(x).PrimaryUpperTolerance = "+0,000"
                     Catch ex As Exception
                         If objVars.Item(x).PrimaryUpperTolerance = ",," Then objVars.Item(x).PrimaryUpperTolerance = "+0.000"
                     End Try
 
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If objVars.Item(x).PrimaryLowerTolerance = ",," Then objVars.Item(x).PrimaryLowerTolerance = "-0,000"
                     Catch ex As Exception
                         If objVars.Item(x).PrimaryLowerTolerance = ",," Then objVars.Item(x).PrimaryLowerTolerance = "-0.000"
                     End Try
 
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If objVars.Item(x).PrimaryUpperTolerance = ";;" Then objVars.Item(x).PrimaryUpperTolerance = "+0,000"
                     Catch ex As Exception
                         If objVars.Item(x).PrimaryUpperTolerance = ";;" Then objVars.Item(x).PrimaryUpperTolerance = "+0.000"
                     End Try
 
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If objVars.Item(x).PrimaryLowerTolerance = ";;" Then objVars.Item(x).PrimaryLowerTolerance = "-0,000"
                     Catch ex As Exception
                         If objVars.Item(x).PrimaryLowerTolerance = ";;" Then objVars.Item(x).PrimaryLowerTolerance = "-0.000"
@@ -183,7 +183,7 @@ Public Class UpdateFunktionen
                     test = CType(objVars.Item(x).PrimaryUpperTolerance, String)
 
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         ' This removes one leading space only. The value is re-read before the
                         ' double-space check, which then sees the shortened text.
                         If Left(test, 1) = " " Then
@@ -201,7 +201,7 @@ Public Class UpdateFunktionen
 
                     test = CType(objVars.Item(x).PrimaryLowerTolerance, String)
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 1) = " " Then
                             lenge = Len(test)
                             test = Right(test, lenge - 1)
@@ -219,7 +219,7 @@ Public Class UpdateFunktionen
                     ' are removed in total. For example, "   0,1" becomes "  0,1" and then "0,1".
                     test = CType(objVars.Item(x).PrimaryUpperTolerance, String)
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 2) = "  " Then
                             lenge = Len(test)
                             test = Right(test, lenge - 2)
@@ -235,7 +235,7 @@ Public Class UpdateFunktionen
 
                     test = CType(objVars.Item(x).PrimaryLowerTolerance, String)
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 2) = "  " Then
                             lenge = Len(test)
                             test = Right(test, lenge - 2)
@@ -251,7 +251,7 @@ Public Class UpdateFunktionen
 
                     test = CType(objVars.Item(x).PrimaryUpperTolerance, String)
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         ' Right keeps everything after the sign, and "+0" is put back in front, so
                         ' "+,05" becomes "+0,05".
                         If Left(test, 2) = "+," Then
@@ -269,7 +269,7 @@ Public Class UpdateFunktionen
 
                     test = CType(objVars.Item(x).PrimaryLowerTolerance, String)
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         ' A lower tolerance written with "+" keeps its "+". Only the missing
                         ' leading zero is added.
                         If Left(test, 2) = "+," Then
@@ -287,7 +287,7 @@ Public Class UpdateFunktionen
 
                     test = CType(objVars.Item(x).PrimaryUpperTolerance, String)
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 2) = "-," Then
                             lenge = Len(test)
                             test = Right(test, lenge - 1)
@@ -303,7 +303,7 @@ Public Class UpdateFunktionen
 
                     test = CType(objVars.Item(x).PrimaryLowerTolerance, String)
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 2) = "-," Then
                             lenge = Len(test)
                             test = Right(test, lenge - 1)
@@ -319,7 +319,7 @@ Public Class UpdateFunktionen
 
                     test = CType(objVars.Item(x).PrimaryUpperTolerance, String)
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         ' This cannot clash with the "-," rule above, because "--," has "-" as its
                         ' second character and never matches "-,". Two characters are dropped, so
                         ' "--,05" becomes "-0,05".
@@ -338,7 +338,7 @@ Public Class UpdateFunktionen
 
                     test = CType(objVars.Item(x).PrimaryLowerTolerance, String)
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 3) = "--," Then
                             lenge = Len(test)
                             test = Right(test, lenge - 2)
@@ -354,7 +354,7 @@ Public Class UpdateFunktionen
 
                     test = CType(objVars.Item(x).PrimaryUpperTolerance, String)
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 3) = "++," Then
                             lenge = Len(test)
                             test = Right(test, lenge - 2)
@@ -370,7 +370,7 @@ Public Class UpdateFunktionen
 
                     test = CType(objVars.Item(x).PrimaryLowerTolerance, String)
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 3) = "++," Then
                             lenge = Len(test)
                             test = Right(test, lenge - 2)
@@ -386,7 +386,7 @@ Public Class UpdateFunktionen
 
                     test = CType(objVars.Item(x).PrimaryUpperTolerance, String)
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         ' Under the Try branch, both the sign and the dot are dropped and the
                         ' value is rebuilt with a comma, so "+.05" becomes "+0,05". Under the
                         ' Catch branch, only the sign is dropped and the dot is kept, giving
@@ -407,7 +407,7 @@ Public Class UpdateFunktionen
                     test = CType(objVars.Item(x).PrimaryLowerTolerance, String)
 
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 2) = "+." Then
                             lenge = Len(test)
                             test = Right(test, lenge - 2)
@@ -423,7 +423,7 @@ Public Class UpdateFunktionen
 
                     test = CType(objVars.Item(x).PrimaryUpperTolerance, String)
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 2) = "-." Then
                             lenge = Len(test)
                             test = Right(test, lenge - 2)
@@ -439,7 +439,7 @@ Public Class UpdateFunktionen
 
                     test = CType(objVars.Item(x).PrimaryLowerTolerance, String)
                     Try
-                        q = CDbl("0,000")
+                        q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 2) = "-." Then
                             lenge = Len(test)
                             test = Right(test, lenge - 2)
@@ -565,6 +565,7 @@ Public Class UpdateFunktionen
             Next x
         End If
         ProgressBar1.Visible = False
+        ListViewEx1.Cursor = System.Windows.Forms.Cursors.Default
         Button.Visible = False
         Me.ToolBarButton2.Enabled = False
         Me.ToolBarButton4.Enabled = True

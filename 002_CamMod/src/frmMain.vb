@@ -147,6 +147,7 @@ Public Class frmMain
         hDCDesk = GetDC(hWndDesk)
         ' 96 and 120 dpi each get a hand-tuned layout; the designer sizes assume 96.
         logPix = GetDeviceCaps(hDCDesk, LOGPIXELSX)
+        ReleaseDC(hWndDesk, hDCDesk)
 
         Select Case logPix
             Case 96
@@ -561,8 +562,8 @@ Public Class frmMain
 
 
 
-            ' ProgressBar.Value must stay within Minimum and Maximum; the designer leaves Maximum
-            ' at its default of 100.
+            ' ProgressBar.Value must stay within Minimum and Maximum; AddVar set Maximum to the
+            ' variable count, which is at least the number of rows.
             For x = 0 To ListViewEx1.Items.Count() - 1
                 ProgressBar1.Value = x
                 ListViewEx1.Items(x).SubItems(7).Text = RadioButton1.Text
@@ -900,11 +901,11 @@ Public Class frmMain
 
             ' rcNormalPosition is the restored position in workspace coordinates, which differ
             ' from screen coordinates when a taskbar sits at the top or left. Form_Load reads it
-            ' back into Left and Top.
+            ' back into Left and Top, so the work area's offset on its screen is added.
             Me.rectan = wp.rcNormalPosition
             Me.rectan = wp.rcNormalPosition
-            RegistryOptions.SetPosX(Me.rectan.Left_Renamed)
-            RegistryOptions.SetPosY(Me.rectan.Top_Renamed)
+            RegistryOptions.SetPosX(Me.rectan.Left_Renamed + Screen.GetWorkingArea(Me).Left - Screen.GetBounds(Me).Left)
+            RegistryOptions.SetPosY(Me.rectan.Top_Renamed + Screen.GetWorkingArea(Me).Top - Screen.GetBounds(Me).Top)
         End If
     End Sub
 #End Region

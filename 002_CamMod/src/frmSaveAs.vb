@@ -237,6 +237,8 @@ Partial Public Class frmSaveAs
                 Try
                     PartSave()
                 Catch ex As Exception
+                    MessageBox.Show("Speichern nicht erfolgreich." & vbLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    app.DelayCompute = False
                 End Try
             Case 2  'Saveas IGES
                 ' TempSave saves the active document under a temp name first. All changes then
@@ -246,8 +248,9 @@ Partial Public Class frmSaveAs
                     objDoc.SaveAs(Eigenschaften.FileNameNew & TypTXT & ".igs")
                     objDoc.Close()
                 Catch ex As Exception
-                    ' The document is closed even when the export fails, so the original can be
-                    ' reopened below.
+                    ' The failure is shown, and the document is closed even when the export
+                    ' fails, so the original can be reopened below.
+                    MessageBox.Show("Export nicht erfolgreich." & vbLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     objDoc.Close()
                 End Try
                 Try
@@ -266,6 +269,7 @@ Partial Public Class frmSaveAs
                     objDoc.SaveAs(Eigenschaften.FileNameNew & TypTXT & ".sat")
                     objDoc.Close()
                 Catch ex As Exception
+                    MessageBox.Show("Export nicht erfolgreich." & vbLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     objDoc.Close()
                 End Try
                 Try
@@ -280,6 +284,7 @@ Partial Public Class frmSaveAs
                     objDoc.SaveAs(Eigenschaften.FileNameNew & TypTXT & ".stp")
                     objDoc.Close()
                 Catch ex As Exception
+                    MessageBox.Show("Export nicht erfolgreich." & vbLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     objDoc.Close()
                 End Try
                 Try
@@ -294,6 +299,7 @@ Partial Public Class frmSaveAs
                     objDoc.SaveAs(Eigenschaften.FileNameNew & TypTXT & ".x_t")
                     objDoc.Close()
                 Catch ex As Exception
+                    MessageBox.Show("Export nicht erfolgreich." & vbLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     objDoc.Close()
                 End Try
                 Try
@@ -347,6 +353,8 @@ Partial Public Class frmSaveAs
         objDoc.Application.DelayCompute = False
         app.StartCommand(SolidEdgeFramework.SolidEdgeCommandConstants.igViewSheetFitView)
         app.StartCommand(SolidEdgeConstants.SolidEdgeCommandConstants.igApplicationCloseCmd)
+        ' The copy is saved again with its new dimensions before it is closed.
+        objDoc.Save()
         objDoc.Close()
     End Function
 
