@@ -35,6 +35,19 @@ Module Host
         Rufe(Leiste, "OnButtonClick", New ToolBarButtonClickEventArgs(Knopf))
     End Sub
 
+    ' A shown form that the window manager has made the active one, for code that reads
+    ' Form.ActiveForm.
+    Public Function AktivesFenster() As Form
+        Dim Fenster As New Form
+        Fenster.Show()
+        Dim Bis As Date = Now.AddSeconds(10)
+        Do While Form.ActiveForm Is Nothing And Now < Bis
+            Application.DoEvents()
+        Loop
+        Assert.NotNull(Form.ActiveForm)
+        Return Fenster
+    End Function
+
     ' Waits for the worker thread the form started last.
     Public Sub Warte(ByVal Form As Object)
         Dim Thread As Threading.Thread = Lies(Form, "Thread")

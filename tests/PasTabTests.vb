@@ -3,17 +3,17 @@ Imports SolidEdgeFrameworkSupport
 ' The fit-tolerance table behind its licence check: the fields Load sets behind the check are set
 ' from a drawing of the host stand-in.
 Public Class PasTabTests
-    Private Shared Function Zeichnung() As PasTab.frmMain
-        Dim app = Host.Öffnen("Tabelle.dft",
+    Private Shared Function Zeichnung(ByVal ParamArray Weitere() As String) As PasTab.frmMain
+        Dim app = Host.Öffnen("Tabelle.dft", {
             "Variable|Abstand|0.05",
             "Dimension|D9|0.025|9|H7|+0,021|0",
             "Dimension|D2|0.12|2||0,1|0,05",
             "Dimension|D3|0.01|3||+0,2|-0,1",
-            "Dimension|D1|0.04|1|||",
+            "Dimension|D1|0.04|1|||"}.Concat(Weitere).Concat({
             "Sheet|0.297|0.21|23|A4-Quer",
             "Layer|Default|True",
             "TextBox|Default|0.1|0.1|0.02|0.005|0.0035|Arial|Titel",
-            "ActiveLayer|Default")
+            "ActiveLayer|Default"}).ToArray())
         PasTab.Reg.SetDefault()
         Dim frm As New PasTab.frmMain
         Dim doc As SolidEdgeDraft.DraftDocument = app.ActiveDocument
@@ -81,6 +81,46 @@ Public Class PasTabTests
         Assert.True(frm.Button1.Enabled)
     End Sub
 
+    ' An interference fit keeps its positive lower deviation, an empty tolerance counts as 0, and
+    ' settings stored with a decimal point place the rows as the defaults do.
+    <Fact>
+    Public Sub TableReadsSignsEmptyTolerancesAndEitherSeparator()
+        Dim frm = Zeichnung("Dimension|P6|0.01|3||+0,042|+0,026", "Dimension|D0|0.01|3|||")
+        PasTab.Reg.SetFilter(1)
+        PasTab.Reg.SetForm(1)
+        PasTab.Reg.SetSelectPos(2)
+        PasTab.Reg.SetHöhe("0.00573")
+        PasTab.Reg.SetT3("0.005")
+        frm.UpdateSheet()
+        Warte(frm)
+        Dim b = Boxen(frm)
+        Assert.Contains("10,042/10,026@0.025,0.18208", b)
+        Assert.Contains("10/10@0.025,0.17635", b)
+        Dim app As SolidEdgeFramework.Application = Lies(frm, "app")
+        Dim P6 As Dimension = CType(app.ActiveDocument, SolidEdgeDraft.DraftDocument).Variables.Query("P6").Item(1)
+        Assert.Equal("+0,026", P6.PrimaryLowerTolerance)
+    End Sub
+
+    ' A setting that cannot be read ends the run, which gives back the controls and the layer.
+    <Fact>
+    Public Sub FailedRunRestoresControlsAndLayer()
+        Dim frm = Zeichnung()
+        PasTab.Reg.SetFilter(2)
+        PasTab.Reg.SetHöhe("keine Zahl")
+        Dim app As SolidEdgeFramework.Application = Lies(frm, "app")
+        Dim Schicht As SolidEdgeFramework.Layer = Lies(frm, "objLayer")
+        ' The worker as StartThread hands it the form's objects.
+        Dim Lauf As New PasTab.UpdateFunktionen With {
+            .ProgressBar1 = frm.ProgressBar1, .objPassmaßLayer = Schicht, .objTxtboxs = Lies(frm, "objTxtboxs"),
+            .objVars = app.ActiveDocument.Variables.Query("*"), .UOM = Lies(frm, "UOM"), .objSheetSetup = Lies(frm, "objSheetSetup"),
+            .objLayerOld = Lies(frm, "objLayerOld"), .objApp = app, .objToolBar = frm.ToolBar1, .objTabControl = frm.TabControl1, .objButton = frm.Button1}
+        Assert.ThrowsAny(Of Exception)(Sub() Lauf.PasTab_Threading())
+        Assert.True(frm.ToolBar1.Enabled)
+        Assert.True(frm.TabControl1.Enabled)
+        Assert.True(frm.Button1.Enabled)
+        Assert.True(Schicht.Show)
+    End Sub
+
     <Theory>
     <InlineData(1, "25,00  H7|120,00  |10,00  ")>
     <InlineData(2, "25,00  H7|10,00  ")>
@@ -121,6 +161,8 @@ Public Class PasTabTests
         Assert.Equal("23,20 mm", PasTab.TestText.TextFeldWidth("  Paßmaß   ", Nothing, boxes, UOM))
         Assert.Equal(1, boxes.Count)
         Assert.Equal(CStr(0.0035 * 1.6), PasTab.Reg.GetHöhe())
+        PasTab.Reg.SetSchriftgrad("0.0035")
+        Assert.Equal("23,20 mm", PasTab.TestText.TextFeldWidth("  Paßmaß   ", Nothing, boxes, UOM))
 
         frm.TextBox8.Text = "10 mm"
         frm.B1()
@@ -152,6 +194,23 @@ Public Class PasTabTests
         frm.Linienbreite()
         Assert.Equal("0,35 mm", frm.ComboBox3.Text)
         Assert.Equal(9, frm.ComboBox3.Items.Count)
+    End Sub
+
+    ' Load fills the fields from the settings behind the licence check; values stored with a
+    ' decimal point read as the defaults with the comma do.
+    <Fact>
+    Public Sub FieldsShowTheSettingsStoredWithEitherSeparator()
+        Dim frm = Zeichnung()
+        PasTab.Reg.SetT1("0.0075")
+        PasTab.Reg.SetSchriftgrad("0.0035")
+        PasTab.Reg.SetB1("25.5")
+        Using Aktiv = Host.AktivesFenster()
+            frm.Texte()
+        End Using
+        Assert.Equal("7,50 mm", frm.TextBox3.Text)
+        Assert.Equal("5,00 mm", frm.TextBox2.Text)
+        Assert.Equal("3,50 mm", frm.TextBox7.Text)
+        Assert.Equal("25,50 mm", frm.TextBox8.Text)
     End Sub
 
     <Fact>

@@ -5,68 +5,68 @@ Module KopfFußZeile
         ' If the stored value does not convert directly, commas are turned into dots and the
         ' conversion is retried; a failure in the retry is not caught and leaves this sub.
         Try
-            T1 = Reg.GetT1
+            T1 = Double.Parse(Reg.GetT1, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T1 = Replace(Reg.GetT1, ",", ".")
+            T1 = Double.Parse(Replace(Reg.GetT1, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            T2 = Reg.GetT2
+            T2 = Double.Parse(Reg.GetT2, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T2 = Replace(Reg.GetT2, ",", ".")
+            T2 = Double.Parse(Replace(Reg.GetT2, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            T3 = Reg.GetT3
+            T3 = Double.Parse(Reg.GetT3, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T3 = Replace(Reg.GetT3, ",", ".")
+            T3 = Double.Parse(Replace(Reg.GetT3, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            T4 = Reg.GetT4
+            T4 = Double.Parse(Reg.GetT4, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T4 = Replace(Reg.GetT4, ",", ".")
+            T4 = Double.Parse(Replace(Reg.GetT4, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            T5 = Reg.GetT5
+            T5 = Double.Parse(Reg.GetT5, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T5 = Replace(Reg.GetT5, ",", ".")
+            T5 = Double.Parse(Replace(Reg.GetT5, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            T6 = Reg.GetT6
+            T6 = Double.Parse(Reg.GetT6, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T6 = Replace(Reg.GetT6, ",", ".")
+            T6 = Double.Parse(Replace(Reg.GetT6, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
 
         Dim B1, B2, B3, B4, B5 As Double
         Try
-            B1 = Reg.GetB1
+            B1 = Double.Parse(Reg.GetB1, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B1 = Replace(Reg.GetB1, ",", ".")
+            B1 = Double.Parse(Replace(Reg.GetB1, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            B2 = Reg.GetB2
+            B2 = Double.Parse(Reg.GetB2, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B2 = Replace(Reg.GetB2, ",", ".")
+            B2 = Double.Parse(Replace(Reg.GetB2, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            B3 = Reg.GetB3
+            B3 = Double.Parse(Reg.GetB3, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B3 = Replace(Reg.GetB3, ",", ".")
+            B3 = Double.Parse(Replace(Reg.GetB3, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            B4 = Reg.GetB4
+            B4 = Double.Parse(Reg.GetB4, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B4 = Replace(Reg.GetB4, ",", ".")
+            B4 = Double.Parse(Replace(Reg.GetB4, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            B5 = Reg.GetB5
+            B5 = Double.Parse(Reg.GetB5, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B5 = Replace(Reg.GetB5, ",", ".")
+            B5 = Double.Parse(Replace(Reg.GetB5, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
 
         Dim Höhe As Double
         Try
-            Höhe = Reg.GetHöhe
+            Höhe = Double.Parse(Reg.GetHöhe, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            Höhe = Replace(Reg.GetHöhe, ",", ".")
+            Höhe = Double.Parse(Replace(Reg.GetHöhe, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
 
         ' Corner 1 places the row at (T2, T1); corner 2 measures X from T3 and Y down from the top
@@ -271,21 +271,21 @@ Module KopfFußZeile
         Dim Höhe, Linienbreite, Schriftgrad, Zeile As Double
 
         Try
-            Höhe = Reg.GetHöhe
+            Höhe = Double.Parse(Reg.GetHöhe, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            Höhe = Replace(Reg.GetHöhe, ",", ".")
+            Höhe = Double.Parse(Replace(Reg.GetHöhe, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            Linienbreite = Reg.GetLinienbreite
+            Linienbreite = Double.Parse(Reg.GetLinienbreite, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            Linienbreite = Replace(Reg.GetLinienbreite, ",", ".")
+            Linienbreite = Double.Parse(Replace(Reg.GetLinienbreite, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
             ' The stored font size is multiplied by 1000 before unit parsing; in the fallback the
             ' comma is replaced first, so "3,5" becomes 3500.
-            Schriftgrad = Reg.GetSchriftgrad * 1000
+            Schriftgrad = Double.Parse(Reg.GetSchriftgrad, Globalization.NumberStyles.Float) * 1000
         Catch ex As Exception
-            Schriftgrad = Replace(Reg.GetSchriftgrad, ",", ".") * 1000
+            Schriftgrad = Double.Parse(Replace(Reg.GetSchriftgrad, ",", "."), Globalization.CultureInfo.InvariantCulture) * 1000
         End Try
 
 
@@ -304,9 +304,9 @@ Module KopfFußZeile
         objTxtbox.Edit.HorizontalAlignment = SolidEdgeFrameworkSupport.TextHorizontalAlignmentConstants.igTextCenter
         ' The box height is set to the parsed font size, which makes the row as tall as the text.
         objTxtbox.Height = UOM.ParseUnit(1, Schriftgrad)
-        ' Shifts the finished box by the stored Höhe in Y, taken raw without the comma fallback or
-        ' unit parsing. In corners 2 and 3 this adds back the Höhe subtracted when Yr was set.
-        objTxtbox.Move(0, 0, 0, Reg.GetHöhe)
+        ' Shifts the finished box by the stored Höhe in Y, as read above, without unit parsing. In
+        ' corners 2 and 3 this adds back the Höhe subtracted when Yr was set.
+        objTxtbox.Move(0, 0, 0, Höhe)
 
     End Sub
 
@@ -320,19 +320,19 @@ Module KopfFußZeile
         Dim Höhe, Linienbreite, Schriftgrad, Zeile As Double
 
         Try
-            Höhe = Reg.GetHöhe
+            Höhe = Double.Parse(Reg.GetHöhe, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            Höhe = Replace(Reg.GetHöhe, ",", ".")
+            Höhe = Double.Parse(Replace(Reg.GetHöhe, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            Linienbreite = Reg.GetLinienbreite
+            Linienbreite = Double.Parse(Reg.GetLinienbreite, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            Linienbreite = Replace(Reg.GetLinienbreite, ",", ".")
+            Linienbreite = Double.Parse(Replace(Reg.GetLinienbreite, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            Schriftgrad = Reg.GetSchriftgrad
+            Schriftgrad = Double.Parse(Reg.GetSchriftgrad, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            Schriftgrad = Replace(Reg.GetSchriftgrad, ",", ".")
+            Schriftgrad = Double.Parse(Replace(Reg.GetSchriftgrad, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
 
         Zeile = Höhe
@@ -347,7 +347,7 @@ Module KopfFußZeile
         objTxtbox.Edit.Font = Reg.GetSchriftart
         objTxtbox.Edit.HorizontalAlignment = SolidEdgeFrameworkSupport.TextHorizontalAlignmentConstants.igTextCenter
         objTxtbox.Height = Schriftgrad
-        objTxtbox.Move(0, 0, 0, Reg.GetHöhe)
+        objTxtbox.Move(0, 0, 0, Höhe)
 
     End Sub
 

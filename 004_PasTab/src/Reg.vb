@@ -23,18 +23,20 @@ Module Reg
         ' Nothing here means no settings have been saved yet for this user.
         objRegistry = Registry.CurrentUser.OpenSubKey("SOFTWARE\SE_Tools_100\PasTab", True)
         If objRegistry Is Nothing OrElse objRegistry.GetValue("T1") Is Nothing Then Call SetDefault()
+        If Not objRegistry Is Nothing Then objRegistry.Close()
     End Sub
 
     ''' <summary>
-    ''' Overwrites every default. Decimal settings are stored as text with a comma separator, so
-    ''' they are only valid numbers for a culture that reads the comma as decimal.
+    ''' Overwrites every default. Decimal settings are stored as text with a comma separator; their
+    ''' readers take the comma or the point under any culture.
     ''' </summary>
     Public Sub SetDefault()
         Dim objRegistry As Microsoft.Win32.RegistryKey
         objRegistry = Registry.CurrentUser.OpenSubKey("SOFTWARE", True)
-        ' CreateSubKey also creates SE_Tools_100 if it is absent. Its returned key is not kept, so
-        ' the key is opened again below for writing.
-        Call objRegistry.CreateSubKey("SE_Tools_100\PasTab")
+        ' CreateSubKey also creates SE_Tools_100 if it is absent. Its returned key is closed at
+        ' once, and the key is opened again below for writing.
+        Call objRegistry.CreateSubKey("SE_Tools_100\PasTab").Close()
+        objRegistry.Close()
 
         objRegistry = Registry.CurrentUser.OpenSubKey("SOFTWARE\SE_Tools_100\PasTab", True)
         objRegistry.SetValue("T1", "0,005")

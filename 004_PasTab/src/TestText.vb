@@ -15,12 +15,12 @@ Module TestText
         objTxtbox = objTxtboxs.Add(0, 0, 0)
         objTxtbox.Layer = "Passmaß"
         objTxtbox.Edit.Font = GetSchriftart()
-        ' CDbl follows the current culture, so the comma-decimal default is retried with a point
-        ' if it cannot be parsed.
+        ' The first read follows the current culture, so text with the other separator is retried
+        ' with a point under the invariant culture.
         Try
-            Grad = CDbl(GetSchriftgrad)
+            Grad = Double.Parse(GetSchriftgrad, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            Grad = CDbl(Replace(GetSchriftgrad, ",", "."))
+            Grad = Double.Parse(Replace(GetSchriftgrad, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         objTxtbox.Edit.TextSize = Grad
         objTxtbox.Text = Text

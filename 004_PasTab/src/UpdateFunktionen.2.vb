@@ -11,6 +11,7 @@ Partial Public Class UpdateFunktionen
     ''' dimension. The controls stay disabled while it runs.
     ''' </summary>
     Public Sub Fall_1()
+        Try
         objToolBar.Enabled = False
         objTabControl.Enabled = False
         objButton.Enabled = False
@@ -57,67 +58,67 @@ Partial Public Class UpdateFunktionen
 
         Try
             ' Each setting is first converted under the current culture. If that fails, the comma
-            ' is replaced by a point and the value is converted again. A second failure propagates
-            ' out of this method.
-            H = Reg.GetHöhe
+            ' is replaced by a point and the value is converted again under the invariant culture.
+            ' A second failure propagates out of this method.
+            H = Double.Parse(Reg.GetHöhe, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            H = Replace(Reg.GetHöhe, ",", ".")
+            H = Double.Parse(Replace(Reg.GetHöhe, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
 
         Try
-            T1 = Reg.GetT1
+            T1 = Double.Parse(Reg.GetT1, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T1 = Replace(Reg.GetT1, ",", ".")
+            T1 = Double.Parse(Replace(Reg.GetT1, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            T2 = Reg.GetT2
+            T2 = Double.Parse(Reg.GetT2, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T2 = Replace(Reg.GetT2, ",", ".")
+            T2 = Double.Parse(Replace(Reg.GetT2, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            T3 = Reg.GetT3
+            T3 = Double.Parse(Reg.GetT3, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T3 = Replace(Reg.GetT3, ",", ".")
+            T3 = Double.Parse(Replace(Reg.GetT3, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            T4 = Reg.GetT4
+            T4 = Double.Parse(Reg.GetT4, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T4 = Replace(Reg.GetT4, ",", ".")
+            T4 = Double.Parse(Replace(Reg.GetT4, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            T5 = Reg.GetT5
+            T5 = Double.Parse(Reg.GetT5, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T5 = Replace(Reg.GetT5, ",", ".")
+            T5 = Double.Parse(Replace(Reg.GetT5, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            T6 = Reg.GetT6
+            T6 = Double.Parse(Reg.GetT6, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T6 = Replace(Reg.GetT6, ",", ".")
+            T6 = Double.Parse(Replace(Reg.GetT6, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            B1 = Reg.GetB1
+            B1 = Double.Parse(Reg.GetB1, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B1 = Replace(Reg.GetB1, ",", ".")
+            B1 = Double.Parse(Replace(Reg.GetB1, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            B2 = Reg.GetB2
+            B2 = Double.Parse(Reg.GetB2, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B2 = Replace(Reg.GetB2, ",", ".")
+            B2 = Double.Parse(Replace(Reg.GetB2, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            B3 = Reg.GetB3
+            B3 = Double.Parse(Reg.GetB3, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B3 = Replace(Reg.GetB3, ",", ".")
+            B3 = Double.Parse(Replace(Reg.GetB3, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            B4 = Reg.GetB4
+            B4 = Double.Parse(Reg.GetB4, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B4 = Replace(Reg.GetB4, ",", ".")
+            B4 = Double.Parse(Replace(Reg.GetB4, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            B5 = Reg.GetB5
+            B5 = Double.Parse(Reg.GetB5, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B5 = Replace(Reg.GetB5, ",", ".")
+            B5 = Double.Parse(Replace(Reg.GetB5, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
 
         KopfFußZeile.Kopfzeile(UOM, objSheetSetup, objTxtboxs,
@@ -198,11 +199,12 @@ Partial Public Class UpdateFunktionen
                         sdim = sup & vbLf & sdown
 
                         ' This writes the parsed number back into the drawing dimension itself.
-                        ' The comma fallback works the same way as for the settings above.
+                        ' The fallback reads the text with a point through Val, so an empty
+                        ' tolerance counts as 0.
                         Try
-                            objDim.PrimaryUpperTolerance = CDbl(objDim.PrimaryUpperTolerance)
+                            objDim.PrimaryUpperTolerance = Double.Parse(objDim.PrimaryUpperTolerance, Globalization.NumberStyles.Float)
                         Catch ex As Exception
-                            objDim.PrimaryUpperTolerance = CDbl(Replace(objDim.PrimaryUpperTolerance, ",", "."))
+                            objDim.PrimaryUpperTolerance = Val(Replace(objDim.PrimaryUpperTolerance, ",", "."))
                         End Try
 
                         ' Preliminary upper limit. It is kept only if the first character of Feld
@@ -214,11 +216,14 @@ Partial Public Class UpdateFunktionen
                         End If
 
                         Try
-                            objDim.PrimaryLowerTolerance = CDbl(objDim.PrimaryLowerTolerance)
+                            objDim.PrimaryLowerTolerance = Double.Parse(objDim.PrimaryLowerTolerance, Globalization.NumberStyles.Float)
                         Catch ex As Exception
-                            objDim.PrimaryLowerTolerance = CDbl(Replace(objDim.PrimaryLowerTolerance, ",", "."))
+                            objDim.PrimaryLowerTolerance = Val(Replace(objDim.PrimaryLowerTolerance, ",", "."))
 
                         End Try
+                        ' The write-back drops the plus of a positive lower deviation, as in an interference
+                        ' fit, so it is put back and the value is added below.
+                        If Left(sdown, 1) = "+" Then objDim.PrimaryLowerTolerance = "+" & objDim.PrimaryLowerTolerance
 
                         ' Branches on the first character of the upper tolerance as it reads after
                         ' the write-back.
@@ -508,19 +513,22 @@ Partial Public Class UpdateFunktionen
                     End If
                 End If
             Next NN
-        ' These steps run only if everything above completed. An exception leaves the controls
-        ' disabled and the layer hidden.
+    End With
+    ' ##########################################
+    ' ##########################################
+        Finally
+        ' These steps also run when a setting or a row throws, so the controls, the alerts and
+        ' the layer always come back.
         ProgressBar1.Value = 0
         objToolBar.Enabled = True
         objTabControl.Enabled = True
         objButton.Enabled = True
-    End With
-    ' ##########################################
-    ' ##########################################
+        objApp.DisplayAlerts = True
         objPassmaßLayer.Show = True
         ' Returns to the layer that was active before the run.
         objLayerOld.Activate()
         ObjReset()
+        End Try
     End Sub
 
 End Class

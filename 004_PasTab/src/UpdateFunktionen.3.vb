@@ -18,6 +18,7 @@ Partial Public Class UpdateFunktionen
 
         ' The controls stay disabled until the end of the method, so nothing else can be started
         ' while the table is rebuilt.
+        Try
         objToolBar.Enabled = False
         objTabControl.Enabled = False
         objButton.Enabled = False
@@ -70,67 +71,67 @@ Partial Public Class UpdateFunktionen
         Dim WORKUCON As String
 
         ' Each setting is converted directly first. If that fails, the registry is read again and
-        ' converted with the decimal comma replaced by a dot. If the retry also fails, the
-        ' exception leaves the method before the controls are enabled again.
+        ' converted with the decimal comma replaced by a dot under the invariant culture. If the
+        ' retry also fails, the exception leaves the method through the Finally at its end.
         Try
-            Hoehe = Reg.GetHöhe()
+            Hoehe = Double.Parse(Reg.GetHöhe(), Globalization.NumberStyles.Float)
         Catch ex As Exception
-            Hoehe = Replace(Reg.GetHöhe(), ",", ".")
+            Hoehe = Double.Parse(Replace(Reg.GetHöhe(), ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            T1 = Reg.GetT1()
+            T1 = Double.Parse(Reg.GetT1(), Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T1 = Replace(Reg.GetT1(), ",", ".")
+            T1 = Double.Parse(Replace(Reg.GetT1(), ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            T2 = Reg.GetT2()
+            T2 = Double.Parse(Reg.GetT2(), Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T2 = Replace(Reg.GetT2(), ",", ".")
+            T2 = Double.Parse(Replace(Reg.GetT2(), ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            T3 = Reg.GetT3()
+            T3 = Double.Parse(Reg.GetT3(), Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T3 = Replace(Reg.GetT3(), ",", ".")
+            T3 = Double.Parse(Replace(Reg.GetT3(), ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            T4 = Reg.GetT4()
+            T4 = Double.Parse(Reg.GetT4(), Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T4 = Replace(Reg.GetT4(), ",", ".")
+            T4 = Double.Parse(Replace(Reg.GetT4(), ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            T5 = Reg.GetT5()
+            T5 = Double.Parse(Reg.GetT5(), Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T5 = Replace(Reg.GetT5(), ",", ".")
+            T5 = Double.Parse(Replace(Reg.GetT5(), ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            T6 = Reg.GetT6()
+            T6 = Double.Parse(Reg.GetT6(), Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T6 = Replace(Reg.GetT6(), ",", ".")
+            T6 = Double.Parse(Replace(Reg.GetT6(), ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            B1 = Reg.GetB1()
+            B1 = Double.Parse(Reg.GetB1(), Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B1 = Replace(Reg.GetB1(), ",", ".")
+            B1 = Double.Parse(Replace(Reg.GetB1(), ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            B2 = Reg.GetB2()
+            B2 = Double.Parse(Reg.GetB2(), Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B2 = Replace(Reg.GetB2(), ",", ".")
+            B2 = Double.Parse(Replace(Reg.GetB2(), ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            B3 = Reg.GetB3()
+            B3 = Double.Parse(Reg.GetB3(), Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B3 = Replace(Reg.GetB3(), ",", ".")
+            B3 = Double.Parse(Replace(Reg.GetB3(), ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            B4 = Reg.GetB4()
+            B4 = Double.Parse(Reg.GetB4(), Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B4 = Replace(Reg.GetB4(), ",", ".")
+            B4 = Double.Parse(Replace(Reg.GetB4(), ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            B5 = Reg.GetB5()
+            B5 = Double.Parse(Reg.GetB5(), Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B5 = Replace(Reg.GetB5(), ",", ".")
+            B5 = Double.Parse(Replace(Reg.GetB5(), ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
 
         KopfFußZeile.Kopfzeile(UOM, objSheetSetup, objTxtboxs, objTxtbox)
@@ -203,12 +204,12 @@ Partial Public Class UpdateFunktionen
 
                     ' This writes the tolerance back into the dimension on the drawing, so running
                     ' this method changes the drawing, not just the table. If the direct
-                    ' conversion fails, the value is retried with its decimal comma replaced by a
-                    ' dot.
+                    ' conversion fails, the value is retried through Val with its decimal comma
+                    ' replaced by a dot, so an empty tolerance counts as 0.
                     Try
-                        objDim.PrimaryUpperTolerance = CDbl(objDim.PrimaryUpperTolerance)
+                        objDim.PrimaryUpperTolerance = Double.Parse(objDim.PrimaryUpperTolerance, Globalization.NumberStyles.Float)
                     Catch ex As Exception
-                        objDim.PrimaryUpperTolerance = CDbl(Replace(objDim.PrimaryUpperTolerance, ",", "."))
+                        objDim.PrimaryUpperTolerance = Val(Replace(objDim.PrimaryUpperTolerance, ",", "."))
                     End Try
 
                     ' Both branches give nominal plus the signed upper tolerance. This value
@@ -221,10 +222,13 @@ Partial Public Class UpdateFunktionen
                     End If
 
                     Try
-                        objDim.PrimaryLowerTolerance = CDbl(objDim.PrimaryLowerTolerance)
+                        objDim.PrimaryLowerTolerance = Double.Parse(objDim.PrimaryLowerTolerance, Globalization.NumberStyles.Float)
                     Catch ex As Exception
-                        objDim.PrimaryLowerTolerance = CDbl(Replace(objDim.PrimaryLowerTolerance, ",", "."))
+                        objDim.PrimaryLowerTolerance = Val(Replace(objDim.PrimaryLowerTolerance, ",", "."))
                     End Try
+                    ' The write-back drops the plus of a positive lower deviation, as in an interference
+                    ' fit, so it is put back and the value is added below.
+                    If Left(M_Z_BEREICH_ENDE, 1) = "+" Then objDim.PrimaryLowerTolerance = "+" & objDim.PrimaryLowerTolerance
 
                     ' Feld is read back after the numeric write, so the branch depends on how the
                     ' dimension now renders the value. An unsigned upper value gets "+" written
@@ -527,15 +531,18 @@ Partial Public Class UpdateFunktionen
                 End If
             End If
         Next VariablenZaehler
-        ' This runs only if every row was written without an exception. It re-enables the
-        ' controls, shows the table layer again and reactivates the layer that was active before.
+        Finally
+        ' This also runs when a setting or a row throws. It re-enables the controls and the
+        ' alerts, shows the table layer again and reactivates the layer that was active before.
         ProgressBar1.Value = 0
         objToolBar.Enabled = True
         objTabControl.Enabled = True
         objButton.Enabled = True
+        objApp.DisplayAlerts = True
         objPassmaßLayer.Show = True
         objLayerOld.Activate()
         ObjReset()
+        End Try
     End Sub
 
 #End Region

@@ -14,6 +14,7 @@ Partial Public Class UpdateFunktionen
     ''' layers.
     ''' </summary>
     Public Sub Fall_3()
+        Try
         objToolBar.Enabled = False
         objTabControl.Enabled = False
         objButton.Enabled = False
@@ -66,64 +67,64 @@ Partial Public Class UpdateFunktionen
         Try
             ' Each Reg value is tried as is first, then again with commas replaced by dots, so
             ' both decimal separators are accepted.
-            TextZeilenHöhe = Reg.GetHöhe
+            TextZeilenHöhe = Double.Parse(Reg.GetHöhe, Globalization.NumberStyles.Float)
         Catch TextZeilenHöhesr As Exception
-            TextZeilenHöhe = Replace(Reg.GetHöhe, ",", ".")
+            TextZeilenHöhe = Double.Parse(Replace(Reg.GetHöhe, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            YAnfangKopf = Reg.GetT1
+            YAnfangKopf = Double.Parse(Reg.GetT1, Globalization.NumberStyles.Float)
         Catch YAnfangKopfsr As Exception
-            YAnfangKopf = Replace(Reg.GetT1, ",", ".")
+            YAnfangKopf = Double.Parse(Replace(Reg.GetT1, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            YEndeKopf = Reg.GetT2
+            YEndeKopf = Double.Parse(Reg.GetT2, Globalization.NumberStyles.Float)
         Catch YEndeKopfsr As Exception
-            YEndeKopf = Replace(Reg.GetT2, ",", ".")
+            YEndeKopf = Double.Parse(Replace(Reg.GetT2, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            YAnfangFussGroß = Reg.GetT3
+            YAnfangFussGroß = Double.Parse(Reg.GetT3, Globalization.NumberStyles.Float)
         Catch YAnfangFussGroßsr As Exception
-            YAnfangFussGroß = Replace(Reg.GetT3, ",", ".")
+            YAnfangFussGroß = Double.Parse(Replace(Reg.GetT3, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            YEndeFussGroß = Reg.GetT4
+            YEndeFussGroß = Double.Parse(Reg.GetT4, Globalization.NumberStyles.Float)
         Catch YEndeFussGroßsr As Exception
-            YEndeFussGroß = Replace(Reg.GetT4, ",", ".")
+            YEndeFussGroß = Double.Parse(Replace(Reg.GetT4, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            YAnfangFussKlein = Reg.GetT5
+            YAnfangFussKlein = Double.Parse(Reg.GetT5, Globalization.NumberStyles.Float)
         Catch YAnfangFussKleinsr As Exception
-            YAnfangFussKlein = Replace(Reg.GetT5, ",", ".")
+            YAnfangFussKlein = Double.Parse(Replace(Reg.GetT5, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            YEndeFussKlein = Reg.GetT6
+            YEndeFussKlein = Double.Parse(Reg.GetT6, Globalization.NumberStyles.Float)
         Catch YEndeFussKleinsr As Exception
-            YEndeFussKlein = Replace(Reg.GetT6, ",", ".")
+            YEndeFussKlein = Double.Parse(Replace(Reg.GetT6, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            X1 = Reg.GetB1
+            X1 = Double.Parse(Reg.GetB1, Globalization.NumberStyles.Float)
         Catch X1sr As Exception
-            X1 = Replace(Reg.GetB1, ",", ".")
+            X1 = Double.Parse(Replace(Reg.GetB1, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            X2 = Reg.GetB2
+            X2 = Double.Parse(Reg.GetB2, Globalization.NumberStyles.Float)
         Catch X2sr As Exception
-            X2 = Replace(Reg.GetB2, ",", ".")
+            X2 = Double.Parse(Replace(Reg.GetB2, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            X3 = Reg.GetB3
+            X3 = Double.Parse(Reg.GetB3, Globalization.NumberStyles.Float)
         Catch X3sr As Exception
-            X3 = Replace(Reg.GetB3, ",", ".")
+            X3 = Double.Parse(Replace(Reg.GetB3, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            X4 = Reg.GetB4
+            X4 = Double.Parse(Reg.GetB4, Globalization.NumberStyles.Float)
         Catch X4sr As Exception
-            X4 = Replace(Reg.GetB4, ",", ".")
+            X4 = Double.Parse(Replace(Reg.GetB4, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         Try
-            X5 = Reg.GetB5
+            X5 = Double.Parse(Reg.GetB5, Globalization.NumberStyles.Float)
         Catch X5sr As Exception
-            X5 = Replace(Reg.GetB5, ",", ".")
+            X5 = Double.Parse(Replace(Reg.GetB5, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
 
         ' The header is written once, before any rows, even if no dimension qualifies.
@@ -190,10 +191,11 @@ Partial Public Class UpdateFunktionen
                     Toleranzen = ober & vbLf & unter
                     Try
                         ' If the text does not convert under the current culture, the retry
-                        ' converts it again with commas replaced by dots.
-                        objDim.PrimaryUpperTolerance = CDbl(objDim.PrimaryUpperTolerance)
+                        ' converts it again through Val with commas replaced by dots (an empty
+                        ' tolerance gives 0).
+                        objDim.PrimaryUpperTolerance = Double.Parse(objDim.PrimaryUpperTolerance, Globalization.NumberStyles.Float)
                     Catch toleranzensp1 As Exception
-                        objDim.PrimaryUpperTolerance = CDbl(Replace(objDim.PrimaryUpperTolerance, ",", "."))
+                        objDim.PrimaryUpperTolerance = Val(Replace(objDim.PrimaryUpperTolerance, ",", "."))
                     End Try
                     If objDim.PrimaryUpperTolerance < 0 Then
                         bemabezug = (bema - Math.Abs(CDbl(objDim.PrimaryUpperTolerance)))
@@ -203,10 +205,13 @@ Partial Public Class UpdateFunktionen
                     End If
 
                     Try
-                        objDim.PrimaryLowerTolerance = CDbl(objDim.PrimaryLowerTolerance)
+                        objDim.PrimaryLowerTolerance = Double.Parse(objDim.PrimaryLowerTolerance, Globalization.NumberStyles.Float)
                     Catch toleranzensp2 As Exception
-                        objDim.PrimaryLowerTolerance = CDbl(Replace(objDim.PrimaryLowerTolerance, ",", "."))
+                        objDim.PrimaryLowerTolerance = Val(Replace(objDim.PrimaryLowerTolerance, ",", "."))
                     End Try
+                    ' The write-back drops the plus of a positive lower deviation, as in an interference
+                    ' fit, so it is put back and the value is added below.
+                    If Left(unter, 1) = "+" Then objDim.PrimaryLowerTolerance = "+" & objDim.PrimaryLowerTolerance
 
 
                     Feld = objDim.PrimaryUpperTolerance
@@ -350,16 +355,20 @@ Partial Public Class UpdateFunktionen
             End If
         Next Zeile
 
-        ' Resets the progress bar and enables the controls again once all rows are written.
+        Finally
+        ' Resets the progress bar and enables the controls and alerts again once all rows are
+        ' written, or when a setting or a row throws.
         ProgressBar1.Value = 0
         objToolBar.Enabled = True
         objTabControl.Enabled = True
         objButton.Enabled = True
+        objApp.DisplayAlerts = True
 
         objPassmaßLayer.Show = True
         ' Makes objLayerOld the active layer again after the table is written.
         objLayerOld.Activate()
         ObjReset()
+        End Try
     End Sub
 #End Region
 

@@ -138,6 +138,7 @@ Public Class frmMain
 
         hDCDesk = GetDC(hWndDesk)
         logPix = GetDeviceCaps(hDCDesk, LOGPIXELSX)
+        ReleaseDC(hWndDesk, hDCDesk)
 
         ' 96, 120 and 135 DPI get their own form sizes; any other DPI takes the 135 size and warns
         ' the user.
@@ -339,11 +340,11 @@ Public Class frmMain
 
         Dim Breite As Double
         Try
-            ' CDbl uses the current culture; the retry swaps a comma for a dot for values written
-            ' under another decimal separator.
-            Breite = CDbl(Reg.GetLinienbreite)
+            ' The first read uses the current culture; the retry swaps a comma for a dot and reads
+            ' under the invariant culture, for values written under another decimal separator.
+            Breite = Double.Parse(Reg.GetLinienbreite, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            Breite = CDbl(Replace(Reg.GetLinienbreite, ",", "."))
+            Breite = Double.Parse(Replace(Reg.GetLinienbreite, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         ' The stored value is scaled by 1000 before ParseUnit reads it as a typed entry; for
         ' example, a stored 0.00035 is passed as "0.35".
@@ -381,7 +382,7 @@ Public Class frmMain
                 Call PaperWild()
             Case 12
                 Call PaperTall()
-            Case 25
+            Case 13
                 Call PaperWild()
             Case 14
                 Call PaperTall()
@@ -449,7 +450,7 @@ Public Class frmMain
             Case 26
                 Call PaperTall()
             Case 27
-
+                Call PaperWild()
             Case 40
                 Call PaperTall()
             Case 41
@@ -595,10 +596,10 @@ Public Class frmMain
 
         Dim Schriftgrad As Double
         Try
-            Schriftgrad = CDbl(Reg.GetSchriftgrad)
+            Schriftgrad = Double.Parse(Reg.GetSchriftgrad, Globalization.NumberStyles.Float)
 
         Catch ex As Exception
-            Schriftgrad = CDbl(Replace(Reg.GetSchriftgrad, ",", "."))
+            Schriftgrad = Double.Parse(Replace(Reg.GetSchriftgrad, ",", "."), Globalization.CultureInfo.InvariantCulture)
 
         End Try
         ' The text height is stored unscaled, so FormatUnit takes it directly, unlike the column
@@ -611,89 +612,89 @@ Public Class frmMain
         'Tabellenformatwerte
         Dim T1 As Double
         Try
-            T1 = CDbl(Reg.GetT1)
+            T1 = Double.Parse(Reg.GetT1, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T1 = CDbl(Replace(Reg.GetT1, ",", "."))
+            T1 = Double.Parse(Replace(Reg.GetT1, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
 
-        TextBox3.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Reg.GetT1)
+        TextBox3.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, T1)
 
         Dim T2 As Double
         Try
-            T2 = CDbl(Reg.GetT2)
+            T2 = Double.Parse(Reg.GetT2, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T2 = CDbl(Replace(Reg.GetT2, ",", "."))
+            T2 = Double.Parse(Replace(Reg.GetT2, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
-        TextBox2.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Reg.GetT2)
+        TextBox2.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, T2)
 
         Dim T3 As Double
         Try
-            T3 = CDbl(Reg.GetT3)
+            T3 = Double.Parse(Reg.GetT3, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T3 = CDbl(Replace(Reg.GetT3, ",", "."))
+            T3 = Double.Parse(Replace(Reg.GetT3, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
-        TextBox1.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Reg.GetT3)
+        TextBox1.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, T3)
 
         Dim T4 As Double
         Try
-            T4 = CDbl(Reg.GetT4)
+            T4 = Double.Parse(Reg.GetT4, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T4 = CDbl(Replace(Reg.GetT4, ",", "."))
+            T4 = Double.Parse(Replace(Reg.GetT4, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
-        TextBox4.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Reg.GetT4)
+        TextBox4.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, T4)
 
         Dim T6 As Double
         Try
-            T6 = CDbl(Reg.GetT6)
+            T6 = Double.Parse(Reg.GetT6, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T6 = CDbl(Replace(Reg.GetT6, ",", "."))
+            T6 = Double.Parse(Replace(Reg.GetT6, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
-        TextBox5.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Reg.GetT6)
+        TextBox5.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, T6)
 
         Dim T5 As Double
         Try
-            T5 = CDbl(Reg.GetT5)
+            T5 = Double.Parse(Reg.GetT5, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            T5 = CDbl(Replace(Reg.GetT5, ",", "."))
+            T5 = Double.Parse(Replace(Reg.GetT5, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
-        TextBox6.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Reg.GetT5)
+        TextBox6.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, T5)
 
 
         ' Column widths are stored multiplied by 1000 (see B1 to B5), so they go through ParseUnit
         ' as entry strings rather than straight to FormatUnit; for example, a width of 0.025 is
         ' stored as "25" and parsed back from "25".
         Try
-            B1 = CDbl(Reg.GetB1)
+            B1 = Double.Parse(Reg.GetB1, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B1 = CDbl(Replace(Reg.GetB1, ",", "."))
+            B1 = Double.Parse(Replace(Reg.GetB1, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         TextBox8.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, CStr(B1)))
 
         Try
-            B2 = CDbl(Reg.GetB2)
+            B2 = Double.Parse(Reg.GetB2, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B2 = CDbl(Replace(Reg.GetB2, ",", "."))
+            B2 = Double.Parse(Replace(Reg.GetB2, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         TextBox9.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, CStr(B2)))
 
         Try
-            B3 = CDbl(Reg.GetB3)
+            B3 = Double.Parse(Reg.GetB3, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B3 = CDbl(Replace(Reg.GetB3, ",", "."))
+            B3 = Double.Parse(Replace(Reg.GetB3, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         TextBox10.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, CStr(B3)))
 
         Try
-            B4 = CDbl(Reg.GetB4)
+            B4 = Double.Parse(Reg.GetB4, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B4 = CDbl(Replace(Reg.GetB4, ",", "."))
+            B4 = Double.Parse(Replace(Reg.GetB4, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         TextBox11.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, CStr(B4)))
 
         Try
-            B5 = CDbl(Reg.GetB5)
+            B5 = Double.Parse(Reg.GetB5, Globalization.NumberStyles.Float)
         Catch ex As Exception
-            B5 = CDbl(Replace(Reg.GetB5, ",", "."))
+            B5 = Double.Parse(Replace(Reg.GetB5, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
         TextBox12.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, CStr(B5)))
 
@@ -778,12 +779,13 @@ Public Class frmMain
         ' The position is saved only while the form is visible.
         If IsWindowVisible(Me.Handle.ToInt32) Then
 
-            ' rcNormalPosition is the restored-state rectangle; Texte later feeds its Left and Top
-            ' back into Me.Left and Me.Top.
+            ' rcNormalPosition is the restored-state rectangle in workspace coordinates; Texte later
+            ' feeds its Left and Top back into Me.Left and Me.Top, so the work area's offset on its
+            ' screen is added.
             rectan = winplace.rcNormalPosition
             rectan = winplace.rcNormalPosition
-            Reg.SetPosX(rectan.Left_Renamed)
-            Reg.SetPosY(rectan.Top_Renamed)
+            Reg.SetPosX(rectan.Left_Renamed + Screen.GetWorkingArea(Me).Left - Screen.GetBounds(Me).Left)
+            Reg.SetPosY(rectan.Top_Renamed + Screen.GetWorkingArea(Me).Top - Screen.GetBounds(Me).Top)
         End If
 
     End Sub
@@ -929,9 +931,8 @@ Public Class frmMain
 
     End Sub
     ''' <summary>
-    ''' On a parse error Zahl still holds the last value parsed by any handler, and Finally writes
-    ''' that value into this box and into the registry as T1. The other offset boxes and the text
-    ''' height behave the same way.
+    ''' On a parse error Zahl takes this box's stored T1 again, so Finally puts that value back into
+    ''' the box and the registry. The other offset boxes and the text height behave the same way.
     ''' </summary>
     Private Sub TextBox3_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox3.LostFocus
         Try
@@ -941,6 +942,7 @@ Public Class frmMain
         Catch ex As Exception
 
             MessageBox.Show("Invalid unit keyin  ", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Zahl = Val(Replace(Reg.GetT1, ",", "."))
 
         Finally
             TextBox3.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Zahl)
@@ -964,6 +966,7 @@ Public Class frmMain
         Catch ex As Exception
 
             MessageBox.Show("Invalid unit keyin  ", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Zahl = Val(Replace(Reg.GetT2, ",", "."))
 
         Finally
             TextBox2.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Zahl)
@@ -987,6 +990,7 @@ Public Class frmMain
         Catch ex As Exception
 
             MessageBox.Show("Invalid unit keyin  ", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Zahl = Val(Replace(Reg.GetT3, ",", "."))
 
         Finally
             TextBox1.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Zahl)
@@ -1011,6 +1015,7 @@ Public Class frmMain
         Catch ex As Exception
 
             MessageBox.Show("Invalid unit keyin  ", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Zahl = Val(Replace(Reg.GetT4, ",", "."))
 
         Finally
             TextBox4.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Zahl)
@@ -1033,6 +1038,7 @@ Public Class frmMain
         Catch ex As Exception
 
             MessageBox.Show("Invalid unit keyin  ", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Zahl = Val(Replace(Reg.GetT5, ",", "."))
 
         Finally
             TextBox6.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Zahl)
@@ -1054,6 +1060,7 @@ Public Class frmMain
         Catch ex As Exception
 
             MessageBox.Show("Invalid unit keyin  ", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Zahl = Val(Replace(Reg.GetT6, ",", "."))
 
         Finally
             TextBox5.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Zahl)
@@ -1098,6 +1105,7 @@ Public Class frmMain
         Catch ex As Exception
 
             MessageBox.Show("Invalid unit keyin  ", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Zahl = Val(Replace(Reg.GetSchriftgrad, ",", "."))
 
         Finally
             TextBox7.Text = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Zahl)
@@ -1237,8 +1245,8 @@ Public Class frmMain
 
     ''' <summary>
     ''' Re-reads every field so that the registry matches the boxes before a run. A failed parse
-    ''' shows one message per field; for the T boxes and the text height the last good Zahl is
-    ''' written instead.
+    ''' shows one message per field; the T boxes and the text height then get their stored value
+    ''' back.
     ''' </summary>
     Public Sub Update_Text_Felder()
 
@@ -1248,6 +1256,7 @@ Public Class frmMain
         Catch ex As Exception
 
             MessageBox.Show("Invalid unit keyin  ", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Zahl = Val(Replace(Reg.GetT1, ",", "."))
 
         Finally
             Reg.SetT1(CStr(Zahl))
@@ -1262,6 +1271,7 @@ Public Class frmMain
         Catch ex As Exception
 
             MessageBox.Show("Invalid unit keyin  ", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Zahl = Val(Replace(Reg.GetT2, ",", "."))
 
         Finally
 
@@ -1277,6 +1287,7 @@ Public Class frmMain
         Catch ex As Exception
 
             MessageBox.Show("Invalid unit keyin  ", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Zahl = Val(Replace(Reg.GetT3, ",", "."))
 
         Finally
 
@@ -1292,6 +1303,7 @@ Public Class frmMain
         Catch ex As Exception
 
             MessageBox.Show("Invalid unit keyin  ", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Zahl = Val(Replace(Reg.GetT4, ",", "."))
 
         Finally
 
@@ -1307,6 +1319,7 @@ Public Class frmMain
         Catch ex As Exception
 
             MessageBox.Show("Invalid unit keyin  ", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Zahl = Val(Replace(Reg.GetT5, ",", "."))
 
         Finally
 
@@ -1322,6 +1335,7 @@ Public Class frmMain
         Catch ex As Exception
 
             MessageBox.Show("Invalid unit keyin  ", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Zahl = Val(Replace(Reg.GetT6, ",", "."))
 
         Finally
 
@@ -1336,6 +1350,7 @@ Public Class frmMain
         Catch ex As Exception
 
             MessageBox.Show("Invalid unit keyin  ", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Zahl = Val(Replace(Reg.GetSchriftgrad, ",", "."))
 
         Finally
 
@@ -1414,14 +1429,15 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' OK writes all fields to the registry, starts one more run, restores the previous layer and
-    ''' ends the process.
+    ''' OK writes all fields to the registry, starts one more run and waits for it, restores the
+    ''' previous layer and ends the process.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         Me.Visible = False
         Update_Text_Felder()
         Call StartThread()
+        Thread.Join()
         objLayerOld.Activate()
         Me.Visible = False
 
