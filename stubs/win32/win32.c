@@ -3,7 +3,6 @@
  * Under Mono a control's Handle is its X client window; a form's place is its top-level frame's. */
 #include <X11/Xlib.h>
 #include <X11/Xutil.h>
-#include <X11/Xatom.h>
 #include <stdlib.h>
 #include <string.h>
 
@@ -44,32 +43,6 @@ static Window frame_of(Window w)
     Window up;
     while (w && (up = parent_of(w))) w = up;
     return w;
-}
-
-/* The origin of the current desktop's work area (_NET_WORKAREA), where workspace coordinates
- * start; 0,0 where the window manager sets none. */
-static void workarea_origin(Display *dpy, int *x, int *y)
-{
-    Window root = DefaultRootWindow(dpy);
-    Atom type;
-    int format;
-    unsigned long n, after, desktop = 0;
-    unsigned char *data = NULL;
-    *x = *y = 0;
-    if (XGetWindowProperty(dpy, root, XInternAtom(dpy, "_NET_CURRENT_DESKTOP", False), 0, 1, False,
-                           XA_CARDINAL, &type, &format, &n, &after, &data) == Success && data) {
-        if (n == 1) desktop = ((unsigned long *)data)[0];
-        XFree(data);
-        data = NULL;
-    }
-    if (XGetWindowProperty(dpy, root, XInternAtom(dpy, "_NET_WORKAREA", False), 0, 1024, False,
-                           XA_CARDINAL, &type, &format, &n, &after, &data) == Success && data) {
-        if (n >= 4 * (desktop + 1)) {
-            *x = (int)((long *)data)[4 * desktop];
-            *y = (int)((long *)data)[4 * desktop + 1];
-        }
-        XFree(data);
-    }
 }
 
 int GetDesktopWindow(void) { return display() ? (int)DefaultRootWindow(display()) : 0; }
@@ -124,15 +97,11 @@ int GetWindowPlacement(int hwnd, WINDOWPLACEMENT *wp)
     Display *dpy = display();
     XWindowAttributes a;
     Window top, child;
-    int x, y, wx, wy;
+    int x, y;
     if (!dpy) return 0;
     top = frame_of((Window)(unsigned int)hwnd);
     if (!top || !XGetWindowAttributes(dpy, top, &a)) return 0;
     XTranslateCoordinates(dpy, top, DefaultRootWindow(dpy), 0, 0, &x, &y, &child);
-    /* As for a top-level window on Windows: workspace coordinates, from the work area's origin. */
-    workarea_origin(dpy, &wx, &wy);
-    x -= wx;
-    y -= wy;
     wp->length = sizeof(WINDOWPLACEMENT);
     wp->flags = 0;
     wp->showCmd = 1;
