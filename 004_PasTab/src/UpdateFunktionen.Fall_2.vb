@@ -39,7 +39,6 @@ Partial Public Class UpdateFunktionen
                 ' is kept.
                 If objTxtboxs.Item(VariablenZaehler).Layer = "Passmaß" Then
                     objTxtboxs.Item(VariablenZaehler).Delete()
-                Else
                 End If
             Next VariablenZaehler
             objApp.DisplayAlerts = True
@@ -47,7 +46,7 @@ Partial Public Class UpdateFunktionen
 
         Dim VarCount As Integer = objVars.Count
         Dim Hoehe As Double
-        Dim YR As Double
+        Dim y1 As Double
         Dim T1 As Double
         Dim T2 As Double
         Dim T3 As Double
@@ -59,16 +58,16 @@ Partial Public Class UpdateFunktionen
         Dim B3 As Double
         Dim B4 As Double
         Dim B5 As Double
-        Dim T_Wert_Update_String As String
-        Dim M_Z_BEREICH As String
-        Dim M_Z_BEREICH_ANFANG As String
-        Dim M_Z_BEREICH_ENDE As String
-        Dim M_Z_BEREICH_STRL As Integer
-        Dim M_Z_BEREICH_SEAS As String
-        Dim M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN As Double
-        Dim M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN As Double
-        Dim SEASZ As Double
-        Dim WORKUCON As String
+        Dim sd As String
+        Dim sdim As String
+        Dim sup As String
+        Dim sdown As String
+        Dim c As Integer
+        Dim sdimVar As String
+        Dim VarTol As Double
+        Dim VarTolUn As Double
+        Dim x1 As Double
+        Dim FeldText As String
 
         ' Each setting is converted directly first. If that fails, the registry is read again and
         ' converted with the decimal comma replaced by a dot under the invariant culture. If the
@@ -138,24 +137,24 @@ Partial Public Class UpdateFunktionen
 
         ' The chosen position sets the row origin and direction. Position 1 starts one row height
         ' above T1 and grows upward. Positions 2 and 3 start two row heights below T4 or T5,
-        ' measured from the sheet top, and grow downward. For any other value YR stays 0 and no
+        ' measured from the sheet top, and grow downward. For any other value y1 stays 0 and no
         ' rows are written.
         Select Case Reg.GetSelectPos()
             Case 1
                 KopfFußZeile.Yr = T1
                 KopfFußZeile.Xr = T2
-                YR = KopfFußZeile.Yr + Hoehe
+                y1 = KopfFußZeile.Yr + Hoehe
             Case 2
                 KopfFußZeile.Yr = T4
                 KopfFußZeile.Xr = T3
-                YR = objSheetSetup.SheetHeight - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance, UnitString:=T4) - Hoehe
+                y1 = objSheetSetup.SheetHeight - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance, UnitString:=T4) - Hoehe
                 ' This assignment replaces the value computed on the line above. Example: sheet
-                ' height 0.297, T4 0.01 and Hoehe 0.005 give YR = 0.277.
-                YR = objSheetSetup.SheetHeight - T4 - (Hoehe * 2)
+                ' height 0.297, T4 0.01 and Hoehe 0.005 give y1 = 0.277.
+                y1 = objSheetSetup.SheetHeight - T4 - (Hoehe * 2)
             Case 3
                 KopfFußZeile.Yr = T5
                 KopfFußZeile.Xr = T6
-                YR = objSheetSetup.SheetHeight - T5 - (Hoehe * 2)
+                y1 = objSheetSetup.SheetHeight - T5 - (Hoehe * 2)
             Case Else
         End Select
 
@@ -179,28 +178,28 @@ Partial Public Class UpdateFunktionen
                     ' two-character suffix. Text shorter than two characters makes Left throw. The
                     ' remainder is later passed to CDbl, so it must be numeric under the current
                     ' culture.
-                    T_Wert_Update_String = UOM.FormatUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Dbus:=objDim.Value)
-                    M_Z_BEREICH_STRL = Len(T_Wert_Update_String)
-                    T_Wert_Update_String = Left(T_Wert_Update_String, M_Z_BEREICH_STRL - 2)
+                    sd = UOM.FormatUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Dbus:=objDim.Value)
+                    c = Len(sd)
+                    sd = Left(sd, c - 2)
                     ' The first column holds the nominal text followed by the tolerance symbol.
-                    WORKUCON = CStr(T_Wert_Update_String & " " & objDim.PrimaryToleranceSymbol)
+                    FeldText = sd & " " & objDim.PrimaryToleranceSymbol
 
-                    M_Z_BEREICH_ANFANG = objDim.PrimaryUpperTolerance
-                    M_Z_BEREICH_ENDE = objDim.PrimaryLowerTolerance
+                    sup = objDim.PrimaryUpperTolerance
+                    sdown = objDim.PrimaryLowerTolerance
 
                     ' For String, an empty value also compares equal to Nothing, so both a missing
                     ' and an empty tolerance show as "-". These strings are taken before the
                     ' tolerances are normalized below, so the table shows them as the dimension
                     ' first held them.
-                    If M_Z_BEREICH_ANFANG = Nothing Then
-                        M_Z_BEREICH_ANFANG = "-"
+                    If sup = Nothing Then
+                        sup = "-"
                     End If
-                    If M_Z_BEREICH_ENDE = Nothing Then
-                        M_Z_BEREICH_ENDE = "-"
+                    If sdown = Nothing Then
+                        sdown = "-"
                     End If
 
                     ' Upper over lower tolerance, as the two-line text for a half-height column.
-                    M_Z_BEREICH = M_Z_BEREICH_ANFANG & vbLf & M_Z_BEREICH_ENDE
+                    sdim = sup & vbLf & sdown
 
                     ' This writes the tolerance back into the dimension on the drawing, so running
                     ' this method changes the drawing, not just the table. If the direct
@@ -216,9 +215,9 @@ Partial Public Class UpdateFunktionen
                     ' stands only if the tolerance text starts with none of "+", "-" or a digit;
                     ' otherwise the checks below set it again.
                     If objDim.PrimaryUpperTolerance < 0 Then
-                        M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN = CDbl(T_Wert_Update_String) - Math.Abs(CDbl(objDim.PrimaryUpperTolerance))
+                        VarTol = CDbl(sd) - Math.Abs(CDbl(objDim.PrimaryUpperTolerance))
                     Else
-                        M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN = CDbl(T_Wert_Update_String) + Math.Abs(CDbl(objDim.PrimaryUpperTolerance))
+                        VarTol = CDbl(sd) + Math.Abs(CDbl(objDim.PrimaryUpperTolerance))
                     End If
 
                     Try
@@ -228,7 +227,7 @@ Partial Public Class UpdateFunktionen
                     End Try
                     ' The write-back drops the plus of a positive lower deviation, as in an interference
                     ' fit, so it is put back and the value is added below.
-                    If Left(M_Z_BEREICH_ENDE, 1) = "+" Then objDim.PrimaryLowerTolerance = "+" & objDim.PrimaryLowerTolerance
+                    If Left(sdown, 1) = "+" Then objDim.PrimaryLowerTolerance = "+" & objDim.PrimaryLowerTolerance
 
                     ' Feld is read back after the numeric write, so the branch depends on how the
                     ' dimension now renders the value. An unsigned upper value gets "+" written
@@ -237,11 +236,11 @@ Partial Public Class UpdateFunktionen
                     Feld = objDim.PrimaryUpperTolerance
 
                     If Left(Feld, 1) = "+" Then
-                        M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN = CDbl(T_Wert_Update_String) + CDbl(objDim.PrimaryUpperTolerance)
+                        VarTol = CDbl(sd) + CDbl(objDim.PrimaryUpperTolerance)
                     End If
 
                     If Left(Feld, 1) = "-" Then
-                        M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN = CDbl(T_Wert_Update_String) + CDbl(objDim.PrimaryUpperTolerance)
+                        VarTol = CDbl(sd) + CDbl(objDim.PrimaryUpperTolerance)
                     End If
 
                     If Left(Feld, 1) = "0" _
@@ -255,10 +254,8 @@ Partial Public Class UpdateFunktionen
                         Or Left(Feld, 1) = "8" _
                         Or Left(Feld, 1) = "9" Then
 
-                        M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN = CDbl(T_Wert_Update_String) + CDbl(objDim.PrimaryUpperTolerance)
+                        VarTol = CDbl(sd) + CDbl(objDim.PrimaryUpperTolerance)
 
-                        Dim KeepString As String
-                        KeepString = (objDim.PrimaryUpperTolerance.ToString)
                         objDim.PrimaryUpperTolerance = "+" & (objDim.PrimaryUpperTolerance)
                     End If
 
@@ -269,11 +266,11 @@ Partial Public Class UpdateFunktionen
                     Feld = objDim.PrimaryLowerTolerance
 
                     If Left(Feld, 1) = "+" Then
-                        M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN = CDbl(T_Wert_Update_String) + CDbl(objDim.PrimaryLowerTolerance)
+                        VarTolUn = CDbl(sd) + CDbl(objDim.PrimaryLowerTolerance)
                     End If
 
                     If Left(Feld, 1) = "-" Then
-                        M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN = CDbl(T_Wert_Update_String) + CDbl(objDim.PrimaryLowerTolerance)
+                        VarTolUn = CDbl(sd) + CDbl(objDim.PrimaryLowerTolerance)
                     End If
 
                     ' If the lower text starts with none of "+", "-" or a digit, the lower limit
@@ -290,156 +287,137 @@ Partial Public Class UpdateFunktionen
                         Or Left(Feld, 1) = "8" _
                         Or Left(Feld, 1) = "9" Then
 
-                        M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN = CDbl(T_Wert_Update_String) - CDbl(objDim.PrimaryLowerTolerance)
+                        VarTolUn = CDbl(sd) - CDbl(objDim.PrimaryLowerTolerance)
                         objDim.PrimaryLowerTolerance = "-" & (objDim.PrimaryLowerTolerance)
                     End If
 
                     ' Upper limit over lower limit, as the two-line text for the limits column.
-                    M_Z_BEREICH_SEAS = M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN _
-                    & vbLf & M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN
+                    sdimVar = VarTol _
+                    & vbLf & VarTolUn
 
 
-                    '1. 10_SIMPLE
-                    '2. 101_EXCLUDE_CENTER
-                    '3. BEREICH
-                    '4. 4EXCLUDE
                     Select Case Reg.GetSelectPos()
                         ' GetForm picks the columns. Each column starts at Xr plus the widths of
                         ' the columns before it, and B1 to B5 are those widths. Two-line texts use
                         ' TextHalbe and single values use TextNormal. Form 4 has no tolerance
                         ' column, so the upper and lower limits sit at B1 and B1 + B3.
                         Case 1
-                            'Toleranz
                             Select Case Reg.GetForm()
                                 Case 0
-                                    'Simple
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, y1, FeldText, CStr(B1))
                                     KopfFußZeile.TextHalbe _
                                     (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B1), YR, M_Z_BEREICH, CStr(B2))
+                                    UnitString:=B1), y1, sdim, CStr(B2))
                                     ' Rows move up here because position 1 builds the table upward
                                     ' from its base.
-                                    YR = YR + Hoehe
+                                    y1 = y1 + Hoehe
                                 Case 1
-                                    'EXCL_CENTER
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, y1, FeldText, CStr(B1))
                                     KopfFußZeile.TextHalbe _
                                     (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B1), YR, M_Z_BEREICH_SEAS, CStr(B5))
-                                    YR = YR + Hoehe
+                                    UnitString:=B1), y1, sdimVar, CStr(B5))
+                                    y1 = y1 + Hoehe
                                 Case 2
-                                    'Bereich
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, y1, FeldText, CStr(B1))
                                     KopfFußZeile.TextHalbe _
                                     (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B1), YR, M_Z_BEREICH, CStr(B2))
+                                    UnitString:=B1), y1, sdim, CStr(B2))
                                     KopfFußZeile.TextHalbe _
                                     (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B2), YR, M_Z_BEREICH_SEAS, CStr(B5))
-                                    YR = YR + Hoehe
+                                    UnitString:=B2), y1, sdimVar, CStr(B5))
+                                    y1 = y1 + Hoehe
                                 Case 3
-                                    'Exclude
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, y1, FeldText, CStr(B1))
                                     KopfFußZeile.TextHalbe _
                                     (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B1), YR, M_Z_BEREICH, CStr(B2))
+                                    UnitString:=B1), y1, sdim, CStr(B2))
                                     KopfFußZeile.TextNormal _
                                     (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B2), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN), CStr(B3))
+                                    UnitString:=B2), y1, CStr(VarTol), CStr(B3))
                                     KopfFußZeile.TextNormal _
                                     (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B2) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B3), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN), CStr(B4))
-                                    YR = YR + Hoehe
+                                    UnitString:=B3), y1, CStr(VarTolUn), CStr(B4))
+                                    y1 = y1 + Hoehe
                                 Case 4
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, y1, FeldText, CStr(B1))
                                     KopfFußZeile.TextNormal _
                                     (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B1), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN), CStr(B3))
+                                    UnitString:=B1), y1, CStr(VarTol), CStr(B3))
                                     KopfFußZeile.TextNormal _
                                     (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B3), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN), CStr(B4))
-                                    YR = YR + Hoehe
+                                    UnitString:=B3), y1, CStr(VarTolUn), CStr(B4))
+                                    y1 = y1 + Hoehe
                             End Select
 
                         Case 2
-                            'Toleranz mit Wert
-                            'Simple
                             Select Case Reg.GetForm()
                                 Case 0
-                                    'Simple
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, y1, FeldText, CStr(B1))
                                     KopfFußZeile.TextHalbe _
                                     (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B1), YR, M_Z_BEREICH, CStr(B2))
+                                    UnitString:=B1), y1, sdim, CStr(B2))
                                     ' Positions 2 and 3 start at the top of the table and move
                                     ' down one row height per dimension.
-                                    YR = YR - Hoehe
+                                    y1 = y1 - Hoehe
                                 Case 1
-                                    'EXCL_CENTER
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, y1, FeldText, CStr(B1))
                                     KopfFußZeile.TextHalbe _
                                     (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B1), YR, M_Z_BEREICH_SEAS, CStr(B5))
-                                    YR = YR - Hoehe
+                                    UnitString:=B1), y1, sdimVar, CStr(B5))
+                                    y1 = y1 - Hoehe
                                 Case 2
-                                    'Bereich
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, y1, FeldText, CStr(B1))
                                     KopfFußZeile.TextHalbe _
                                     (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B1), YR, M_Z_BEREICH, CStr(B2))
+                                    UnitString:=B1), y1, sdim, CStr(B2))
                                     KopfFußZeile.TextHalbe _
                                     (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B2), YR, M_Z_BEREICH_SEAS, CStr(B5))
-                                    YR = YR - Hoehe
+                                    UnitString:=B2), y1, sdimVar, CStr(B5))
+                                    y1 = y1 - Hoehe
                                 Case 3
-                                    'Exclude
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, y1, FeldText, CStr(B1))
                                     KopfFußZeile.TextHalbe _
                                     (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B1), YR, M_Z_BEREICH, CStr(B2))
+                                    UnitString:=B1), y1, sdim, CStr(B2))
                                     KopfFußZeile.TextNormal _
                                     (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B2), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN), CStr(B3))
+                                    UnitString:=B2), y1, CStr(VarTol), CStr(B3))
                                     KopfFußZeile.TextNormal _
                                     (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B2) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B3), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN), CStr(B4))
-                                    YR = YR - Hoehe
+                                    UnitString:=B3), y1, CStr(VarTolUn), CStr(B4))
+                                    y1 = y1 - Hoehe
                                 Case 4
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, YR, WORKUCON, CStr(B1))
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr, y1, FeldText, CStr(B1))
                                     KopfFußZeile.TextNormal _
                                     (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B1), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN), CStr(B3))
+                                    UnitString:=B1), y1, CStr(VarTol), CStr(B3))
                                     KopfFußZeile.TextNormal _
                                     (UOM, objSheetSetup, objTxtboxs, objTxtbox, KopfFußZeile.Xr + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B3), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN), CStr(B4))
-                                    YR = YR - Hoehe
+                                    UnitString:=B3), y1, CStr(VarTolUn), CStr(B4))
+                                    y1 = y1 - Hoehe
                             End Select
 
                         Case 3
-                            'Bereich
-                            '1. 033_BEREICH_EXCLUDE
-                            '2. 034_Bereich_SPLIT
-                            '3. 35_BEREICH_SPLÌT_EXCL_CENTER
 
 
                             Select Case Reg.GetForm()
@@ -449,80 +427,76 @@ Partial Public Class UpdateFunktionen
                                 ' one unit: width 420, T6 10, B1 30, B2 20 give X = 360, and the
                                 ' row ends at 410.
                                 Case 0
-                                    'Simple
-                                    SEASZ = (objSheetSetup.SheetWidth) - (T6) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    x1 = (objSheetSetup.SheetWidth) - (T6) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B1) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B2)
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ, YR, WORKUCON, CStr(B1))
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, x1, y1, FeldText, CStr(B1))
                                     KopfFußZeile.TextHalbe _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B1), YR, M_Z_BEREICH, CStr(B2))
-                                    YR = YR - Hoehe
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, x1 + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), y1, sdim, CStr(B2))
+                                    y1 = y1 - Hoehe
                                 Case 1
-                                    'EXCL_CENTER
-                                    SEASZ = (objSheetSetup.SheetWidth) - (T6) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    x1 = (objSheetSetup.SheetWidth) - (T6) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B1) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B5)
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ, YR, WORKUCON, CStr(B1))
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, x1, y1, FeldText, CStr(B1))
                                     KopfFußZeile.TextHalbe _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B1), YR, M_Z_BEREICH_SEAS, CStr(B5))
-                                    YR = YR - Hoehe
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, x1 + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), y1, sdimVar, CStr(B5))
+                                    y1 = y1 - Hoehe
                                 Case 2
-                                    'Bereich
-                                    SEASZ = (objSheetSetup.SheetWidth) - (T6) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    x1 = (objSheetSetup.SheetWidth) - (T6) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B1) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B2) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B5)
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ, YR, WORKUCON, CStr(B1))
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, x1, y1, FeldText, CStr(B1))
                                     KopfFußZeile.TextHalbe _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B1), YR, M_Z_BEREICH, CStr(B2))
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, x1 + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), y1, sdim, CStr(B2))
                                     KopfFußZeile.TextHalbe _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, x1 + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B2), YR, M_Z_BEREICH_SEAS, CStr(B5))
-                                    YR = YR - Hoehe
+                                    UnitString:=B2), y1, sdimVar, CStr(B5))
+                                    y1 = y1 - Hoehe
                                 Case 3
-                                    'Exclude
-                                    SEASZ = (objSheetSetup.SheetWidth) - (T6) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    x1 = (objSheetSetup.SheetWidth) - (T6) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B1) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B2) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B3) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B4)
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ, YR, WORKUCON, CStr(B1))
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, x1, y1, FeldText, CStr(B1))
                                     KopfFußZeile.TextHalbe _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B1), YR, M_Z_BEREICH, CStr(B2))
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, x1 + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), y1, sdim, CStr(B2))
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, x1 + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B2), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN), CStr(B3))
+                                    UnitString:=B2), y1, CStr(VarTol), CStr(B3))
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, x1 + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B2) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B3), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN), CStr(B4))
-                                    YR = YR - Hoehe
+                                    UnitString:=B3), y1, CStr(VarTolUn), CStr(B4))
+                                    y1 = y1 - Hoehe
                                 Case 4
-                                    SEASZ = (objSheetSetup.SheetWidth) - (T6) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    x1 = (objSheetSetup.SheetWidth) - (T6) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B1) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B3) - UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B4)
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ, YR, WORKUCON, CStr(B1))
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, x1, y1, FeldText, CStr(B1))
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B1), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_OBEN), CStr(B3))
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, x1 + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    UnitString:=B1), y1, CStr(VarTol), CStr(B3))
                                     KopfFußZeile.TextNormal _
-                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, SEASZ + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
+                                    (UOM, objSheetSetup, objTxtboxs, objTxtbox, x1 + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
                                     UnitString:=B1) + UOM.ParseUnit(Index:=SolidEdgeConstants.UnitTypeConstants.igUnitDistance,
-                                    UnitString:=B3), YR, CStr(M_Z_BEREICH_SEAS_EXCL_CENTER_UNTEN), CStr(B4))
-                                    YR = YR - Hoehe
+                                    UnitString:=B3), y1, CStr(VarTolUn), CStr(B4))
+                                    y1 = y1 - Hoehe
                             End Select
 
                         Case Else
