@@ -85,7 +85,7 @@ Module KopfFußZeile
 
                         ' Each column starts where the previous one ends, so the widths added here
                         ' must be those of the preceding columns in drawing order.
-                        Xr = T2 + UOM.ParseUnit(1, B1)
+                        Xr = T2 + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Abmaß ", B2)
 
                     Case 1
@@ -93,7 +93,7 @@ Module KopfFußZeile
                         Yr = T1
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, "  Paßmaß   ", B1)
 
-                        Xr = T2 + UOM.ParseUnit(1, B1)
+                        Xr = T2 + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Grenzmaß ", B5)
 
                     Case 2
@@ -101,10 +101,10 @@ Module KopfFußZeile
                         Yr = T1
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, "  Paßmaß   ", B1)
 
-                        Xr = T2 + UOM.ParseUnit(1, B1)
+                        Xr = T2 + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Abmaß ", B2)
 
-                        Xr = T2 + UOM.ParseUnit(1, B1) + UOM.ParseUnit(1, B2)
+                        Xr = T2 + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1) + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B2)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Grenzmaß ", B5)
 
 
@@ -113,13 +113,13 @@ Module KopfFußZeile
                         Yr = T1
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, "  Paßmaß   ", B1)
 
-                        Xr = T2 + UOM.ParseUnit(1, B1)
+                        Xr = T2 + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Abmaß ", B2)
 
-                        Xr = T2 + UOM.ParseUnit(1, B1) + UOM.ParseUnit(1, B2)
+                        Xr = T2 + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1) + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B2)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Höchstmaß ", B3)
 
-                        Xr = T2 + UOM.ParseUnit(1, B1) + UOM.ParseUnit(1, B2) + UOM.ParseUnit(1, B3)
+                        Xr = T2 + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1) + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B2) + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B3)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Mindestmaß ", B4)
 
                     Case 4
@@ -127,10 +127,10 @@ Module KopfFußZeile
                         Yr = T1
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, "  Paßmaß   ", B1)
 
-                        Xr = T2 + UOM.ParseUnit(1, B1)
+                        Xr = T2 + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Höchstmaß ", B3)
 
-                        Xr = T2 + UOM.ParseUnit(1, B1) + UOM.ParseUnit(1, B3)
+                        Xr = T2 + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1) + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B3)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Mindestmaß ", B4)
                 End Select
 
@@ -145,7 +145,7 @@ Module KopfFußZeile
                         Yr = objSheetSetup.SheetHeight - T4 - Höhe
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, "  Paßmaß   ", B1)
 
-                        Xr = T3 + UOM.ParseUnit(1, B1)
+                        Xr = T3 + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Abmaß ", B2)
 
                     Case 1
@@ -153,7 +153,7 @@ Module KopfFußZeile
                         Yr = objSheetSetup.SheetHeight - T4 - Höhe
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, "  Paßmaß   ", B1)
 
-                        Xr = T3 + UOM.ParseUnit(1, B1)
+                        Xr = T3 + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Grenzmaß ", B5)
 
                     Case 2
@@ -161,10 +161,10 @@ Module KopfFußZeile
                         Yr = objSheetSetup.SheetHeight - T4 - Höhe
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, "  Paßmaß   ", B1)
 
-                        Xr = T3 + UOM.ParseUnit(1, B1)
+                        Xr = T3 + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Abmaß ", B2)
 
-                        Xr = T3 + UOM.ParseUnit(1, B1) + UOM.ParseUnit(1, B2)
+                        Xr = T3 + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1) + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B2)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Grenzmaß ", B5)
 
 
@@ -173,13 +173,13 @@ Module KopfFußZeile
                         Yr = objSheetSetup.SheetHeight - T4 - Höhe
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, "  Paßmaß   ", B1)
 
-                        Xr = T3 + UOM.ParseUnit(1, B1)
+                        Xr = T3 + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Abmaß ", B2)
 
-                        Xr = T3 + UOM.ParseUnit(1, B1) + UOM.ParseUnit(1, B2)
+                        Xr = T3 + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1) + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B2)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Höchstmaß ", B3)
 
-                        Xr = T3 + UOM.ParseUnit(1, B1) + UOM.ParseUnit(1, B2) + UOM.ParseUnit(1, B3)
+                        Xr = T3 + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1) + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B2) + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B3)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Mindestmaß ", B4)
 
                     Case 4
@@ -187,10 +187,10 @@ Module KopfFußZeile
                         Yr = objSheetSetup.SheetHeight - T4 - Höhe
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, "  Paßmaß   ", B1)
 
-                        Xr = T3 + UOM.ParseUnit(1, B1)
+                        Xr = T3 + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Höchstmaß ", B3)
 
-                        Xr = T3 + UOM.ParseUnit(1, B1) + UOM.ParseUnit(1, B3)
+                        Xr = T3 + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1) + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B3)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Mindestmaß ", B4)
                 End Select
 
@@ -204,56 +204,56 @@ Module KopfFußZeile
                         ' column ends at SheetWidth − T6. Example: if SheetWidth − T6 is 0.410 and
                         ' B1, B2 parse to 0.030 and 0.020, Paßmaß starts at 0.360 and Abmaß at
                         ' 0.390.
-                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(1, B1) - UOM.ParseUnit(1, B2)
+                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1) - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B2)
                         Yr = objSheetSetup.SheetHeight - T5 - Höhe
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, "  Paßmaß   ", B1)
 
-                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(1, B2)
+                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B2)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Abmaß ", B2)
 
                     Case 1
-                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(1, B1) - UOM.ParseUnit(1, B5)
+                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1) - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B5)
                         Yr = objSheetSetup.SheetHeight - T5 - Höhe
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, "  Paßmaß   ", B1)
 
-                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(1, B5)
+                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B5)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Grenzmaß ", B5)
 
                     Case 2
-                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(1, B1) - UOM.ParseUnit(1, B2) - UOM.ParseUnit(1, B5)
+                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1) - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B2) - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B5)
                         Yr = objSheetSetup.SheetHeight - T5 - Höhe
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, "  Paßmaß   ", B1)
 
-                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(1, B2) - UOM.ParseUnit(1, B5)
+                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B2) - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B5)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Abmaß ", B2)
 
-                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(1, B5)
+                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B5)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Grenzmaß ", B5)
 
 
                     Case 3
-                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(1, B1) - UOM.ParseUnit(1, B2) - UOM.ParseUnit(1, B3) - UOM.ParseUnit(1, B4)
+                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1) - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B2) - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B3) - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B4)
                         Yr = objSheetSetup.SheetHeight - T5 - Höhe
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, "  Paßmaß   ", B1)
 
-                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(1, B2) - UOM.ParseUnit(1, B3) - UOM.ParseUnit(1, B4)
+                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B2) - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B3) - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B4)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Abmaß ", B2)
 
-                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(1, B3) - UOM.ParseUnit(1, B4)
+                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B3) - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B4)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Höchstmaß ", B3)
 
-                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(1, B4)
+                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B4)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Mindestmaß ", B4)
 
                     Case 4
-                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(1, B1) - UOM.ParseUnit(1, B3) - UOM.ParseUnit(1, B4)
+                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B1) - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B3) - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B4)
                         Yr = objSheetSetup.SheetHeight - T5 - Höhe
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, "  Paßmaß   ", B1)
 
-                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(1, B3) - UOM.ParseUnit(1, B4)
+                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B3) - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B4)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Höchstmaß ", B3)
 
-                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(1, B4)
+                        Xr = objSheetSetup.SheetWidth - T6 - UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B4)
                         TextNormal(UOM, objSheetSetup, objTxtboxs, objTxtbox, Xr, Yr, " Mindestmaß ", B4)
                 End Select
 
@@ -268,7 +268,7 @@ Module KopfFußZeile
     ''' </summary>
     Sub TextNormal(UOM As SolidEdgeFramework.UnitsOfMeasure, objSheetSetup As SolidEdgeDraft.SheetSetup, objTxtboxs As SolidEdgeFrameworkSupport.TextBoxes, objTxtbox As SolidEdgeFrameworkSupport.TextBox, X As Double, Y As Double, Text As String, B As String)
 
-        Dim Höhe, Linienbreite, Schriftgrad, Zeile As Double
+        Dim Höhe, Linienbreite, Schriftgrad As Double
 
         Try
             Höhe = Double.Parse(Reg.GetHöhe, Globalization.NumberStyles.Float)
@@ -289,21 +289,19 @@ Module KopfFußZeile
         End Try
 
 
-        Zeile = UOM.ParseUnit(1, Höhe)
-
         ' The box spans exactly one column width from X, and the header text is centered within
         ' that width.
-        objTxtbox = objTxtboxs.AddByTwoPoints(X, Y, 0, X + UOM.ParseUnit(1, B), Y, 0)
+        objTxtbox = objTxtboxs.AddByTwoPoints(X, Y, 0, X + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B), Y, 0)
         objTxtbox.Layer = "Passmaß"
         objTxtbox.Text = Text
         objTxtbox.BorderLineStyle = "Continuous"
-        objTxtbox.BorderLineWidth = UOM.ParseUnit(1, Linienbreite)
+        objTxtbox.BorderLineWidth = UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Linienbreite)
         objTxtbox.BorderType = SolidEdgeFrameworkSupport.TextBorderTypeConstants.igNoBorder
-        objTxtbox.Edit.TextSize = UOM.ParseUnit(1, Schriftgrad)
+        objTxtbox.Edit.TextSize = UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Schriftgrad)
         objTxtbox.Edit.Font = Reg.GetSchriftart
         objTxtbox.Edit.HorizontalAlignment = SolidEdgeFrameworkSupport.TextHorizontalAlignmentConstants.igTextCenter
         ' The box height is set to the parsed font size, which makes the row as tall as the text.
-        objTxtbox.Height = UOM.ParseUnit(1, Schriftgrad)
+        objTxtbox.Height = UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Schriftgrad)
         ' Shifts the finished box by the stored Höhe in Y, as read above, without unit parsing. In
         ' corners 2 and 3 this adds back the Höhe subtracted when Yr was set.
         objTxtbox.Move(0, 0, 0, Höhe)
@@ -317,7 +315,7 @@ Module KopfFußZeile
     ''' </summary>
     Sub TextHalbe(UOM As SolidEdgeFramework.UnitsOfMeasure, objSheetSetup As SolidEdgeDraft.SheetSetup, objTxtboxs As SolidEdgeFrameworkSupport.TextBoxes, objTxtbox As SolidEdgeFrameworkSupport.TextBox, X As Double, Y As Double, Text As String, B As String)
 
-        Dim Höhe, Linienbreite, Schriftgrad, Zeile As Double
+        Dim Höhe, Linienbreite, Schriftgrad As Double
 
         Try
             Höhe = Double.Parse(Reg.GetHöhe, Globalization.NumberStyles.Float)
@@ -335,13 +333,11 @@ Module KopfFußZeile
             Schriftgrad = Double.Parse(Replace(Reg.GetSchriftgrad, ",", "."), Globalization.CultureInfo.InvariantCulture)
         End Try
 
-        Zeile = Höhe
-
-        objTxtbox = objTxtboxs.AddByTwoPoints(X, Y, 0, X + UOM.ParseUnit(1, B), Y, 0)
+        objTxtbox = objTxtboxs.AddByTwoPoints(X, Y, 0, X + UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, B), Y, 0)
         objTxtbox.Layer = "Passmaß"
         objTxtbox.Text = Text
         objTxtbox.BorderLineStyle = "Continuous"
-        objTxtbox.BorderLineWidth = UOM.ParseUnit(1, Linienbreite)
+        objTxtbox.BorderLineWidth = UOM.ParseUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, Linienbreite)
         objTxtbox.BorderType = SolidEdgeFrameworkSupport.TextBorderTypeConstants.igNoBorder
         objTxtbox.Edit.TextSize = Schriftgrad / 2
         objTxtbox.Edit.Font = Reg.GetSchriftart

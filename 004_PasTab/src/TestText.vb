@@ -25,7 +25,7 @@ Module TestText
         objTxtbox.Edit.TextSize = Grad
         objTxtbox.Text = Text
         objTxtbox.PlacementType = SolidEdgeFrameworkSupport.TextPlacementTypeConstants.seTextPlacementAnywhere
-        TextFeldWidth = CStr(UOM.FormatUnit(1, objTxtbox.Width + 0.0001))
+        TextFeldWidth = UOM.FormatUnit(SolidEdgeConstants.UnitTypeConstants.igUnitDistance, objTxtbox.Width + 0.0001)
         SetHöhe(CStr(objTxtbox.Height))
         objTxtbox.Delete()
     End Function

@@ -246,8 +246,6 @@ Partial Public Class UpdateFunktionen
                             Left(Feld, 1) = "6" Or Left(Feld, 1) = "7" Or _
                         Left(Feld, 1) = "8" Or Left(Feld, 1) = "9" Then
                             VarTol = CDbl(sd) + CDbl(objDim.PrimaryUpperTolerance)
-                            Dim ok As String
-                            ok = objDim.PrimaryUpperTolerance.ToString
                             objDim.PrimaryUpperTolerance = "+" & objDim.PrimaryUpperTolerance
                         End If
 
