@@ -106,7 +106,7 @@ Public Class frmMain
     Public Zahl_1 As Double
     Public Zahl_2 As Double
 
-    Private Test As Integer
+    Private LayerIndex As Integer
 
     ''' <summary>
     ''' The latest worker thread started by StartThread; Nothing before the first run.
@@ -145,13 +145,13 @@ Public Class frmMain
         Select Case logPix
 
             Case 96
-                Normalgöße()
+                Normalgröße()
             Case 120
-                Normalgöße_120()
+                Normalgröße_120()
             Case 135
-                Normalgöße_135()
+                Normalgröße_135()
             Case Else
-                Normalgöße_135()
+                Normalgröße_135()
                 MsgBox("In den Windows-Einstellungen für die Bildschirmanzeige ist die Schriftgröße nicht " & _
                         vbLf & "auf 'kleine Schriftarten' eingestellt." & vbLf & "Dies führt in einigen Bildschirmmasken zu Darstellungsproblemen.", MsgBoxStyle.Exclamation, "Info")
 
@@ -258,12 +258,12 @@ Public Class frmMain
                     Dim cnt As Integer
 
                     ' The loop does not stop at the first hit, so with duplicate names the last
-                    ' matching layer is used. Test is a class field used as the counter.
-                    For Test = 1 To objLayers.Count
+                    ' matching layer is used. LayerIndex is a class field used as the counter.
+                    For LayerIndex = 1 To objLayers.Count
 
-                        If objLayers.Item(Test).Name = "Passmaß" Then
+                        If objLayers.Item(LayerIndex).Name = "Passmaß" Then
                             LayerVorhanden = True
-                            cnt = Test
+                            cnt = LayerIndex
                         End If
                     Next
 
@@ -364,7 +364,7 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Even options call PaperTall and the odd option after each calls PaperWild; options -1 and
+    ''' Even options call PaperTall and the odd option after each calls PaperWide; options -1 and
     ''' -2, and any unlisted one, leave Panel1 as it is.
     ''' </summary>
     Public Sub Blatt(ByVal SheetSizeOption As String)
@@ -374,103 +374,103 @@ Public Class frmMain
             Case 22
                 Call PaperTall()
             Case 23
-                Call PaperWild()
+                Call PaperWide()
                 ''''A4 quer
             Case 24
                 Call PaperTall()
             Case 25
-                Call PaperWild()
+                Call PaperWide()
             Case 12
                 Call PaperTall()
             Case 13
-                Call PaperWild()
+                Call PaperWide()
             Case 14
                 Call PaperTall()
             Case 15
-                Call PaperWild()
+                Call PaperWide()
             Case 16
                 Call PaperTall()
             Case 17
-                Call PaperWild()
+                Call PaperWide()
             Case 18
                 Call PaperTall()
             Case 19
-                Call PaperWild()
+                Call PaperWide()
             Case 20
                 Call PaperTall()
             Case 21
-                Call PaperWild()
+                Call PaperWide()
             Case -2
 
             Case 8
                 Call PaperTall()
             Case 9
-                Call PaperWild()
+                Call PaperWide()
             Case 4
                 Call PaperTall()
             Case 5
-                Call PaperWild()
+                Call PaperWide()
             Case 0
                 Call PaperTall()
             Case 1
-                Call PaperWild()
+                Call PaperWide()
             Case 2
                 Call PaperTall()
             Case 3
-                Call PaperWild()
+                Call PaperWide()
             Case 10
                 Call PaperTall()
             Case 11
-                Call PaperWild()
+                Call PaperWide()
             Case 6
                 Call PaperTall()
             Case 7
-                Call PaperWild()
+                Call PaperWide()
 
             Case 36
                 Call PaperTall()
             Case 37
-                Call PaperWild()
+                Call PaperWide()
             Case 34
                 Call PaperTall()
             Case 35
-                Call PaperWild()
+                Call PaperWide()
             Case 32
                 Call PaperTall()
             Case 33
-                Call PaperWild()
+                Call PaperWide()
             Case 30
                 Call PaperTall()
             Case 31
-                Call PaperWild()
+                Call PaperWide()
             Case 28
                 Call PaperTall()
             Case 29
-                Call PaperWild()
+                Call PaperWide()
             Case 26
                 Call PaperTall()
             Case 27
-                Call PaperWild()
+                Call PaperWide()
             Case 40
                 Call PaperTall()
             Case 41
-                Call PaperWild()
+                Call PaperWide()
             Case 38
                 Call PaperTall()
             Case 39
-                Call PaperWild()
+                Call PaperWide()
             Case 42
                 Call PaperTall()
             Case 43
-                Call PaperWild()
+                Call PaperWide()
             Case 44
                 Call PaperTall()
             Case 45
-                Call PaperWild()
+                Call PaperWide()
             Case 46
                 Call PaperTall()
             Case 47
-                Call PaperWild()
+                Call PaperWide()
 
             Case -1
 
@@ -499,7 +499,7 @@ Public Class frmMain
     ''' Landscape preview, 149 x 110; with Label1 at 96 x 72, Top = 55 - 36 = 19 and Left = 74.5 -
     ''' 48 = 26.5, stored as 26.
     ''' </summary>
-    Public Sub PaperWild()
+    Public Sub PaperWide()
 
         Panel1.Top = 152
         Panel1.Left = 271
@@ -510,21 +510,21 @@ Public Class frmMain
 
 
     End Sub
-    Public Sub Normalgöße()
+    Public Sub Normalgröße()
 
         Me.Width = 528
         Me.Height = 460
 
 
     End Sub
-    Public Sub Normalgöße_120()
+    Public Sub Normalgröße_120()
 
         Me.Width = 672
         Me.Height = 562
 
 
     End Sub
-    Public Sub Normalgöße_135()
+    Public Sub Normalgröße_135()
 
         Me.Width = 672
         Me.Height = 568
@@ -783,7 +783,6 @@ Public Class frmMain
             ' feeds its Left and Top back into Me.Left and Me.Top, so the work area's offset on its
             ' screen is added.
             rectan = winplace.rcNormalPosition
-            rectan = winplace.rcNormalPosition
             Reg.SetPosX(rectan.Left_Renamed + Screen.GetWorkingArea(Me).Left - Screen.GetBounds(Me).Left)
             Reg.SetPosY(rectan.Top_Renamed + Screen.GetWorkingArea(Me).Top - Screen.GetBounds(Me).Top)
         End If
@@ -798,21 +797,21 @@ Public Class frmMain
 
         Select Case e.Button.ImageIndex
             Case 1
-                Call RestetButton()
+                Call ResetButton()
                 ToolBarButton3.Pushed = True
                 Reg.SetFilter(1)
                 UpdateSheet()
             Case 2
-                Call RestetButton()
+                Call ResetButton()
                 ToolBarButton4.Pushed = True
                 Reg.SetFilter(2)
                 UpdateSheet()
             Case 3
-                Call RestetButton()
+                Call ResetButton()
                 ToolBarButton5.Pushed = True
                 Reg.SetFilter(3)
                 UpdateSheet()
-            ' Refresh does not call RestetButton, so screen updating stays on during this run.
+            ' Refresh does not call ResetButton, so screen updating stays on during this run.
             Case 4
                 Update_Text_Felder()
                 UpdateSheet()
@@ -825,7 +824,7 @@ Public Class frmMain
     ''' Switches Solid Edge to delayed compute and no screen updates before a filter run;
     ''' UpdateSheet turns both back on.
     ''' </summary>
-    Public Sub RestetButton()
+    Public Sub ResetButton()
 
         app.DelayCompute = True
         app.ScreenUpdating = False
@@ -955,7 +954,7 @@ Public Class frmMain
     ''' </summary>
     Private Sub TextBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox3.KeyDown
 
-        If e.KeyValue = 13 Then TextBox2.Focus()
+        If e.KeyValue = Keys.Enter Then TextBox2.Focus()
 
     End Sub
     Private Sub TextBox2_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.LostFocus
@@ -978,7 +977,7 @@ Public Class frmMain
 
     Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox2.KeyDown
 
-        If e.KeyValue = 13 Then TextBox3.Focus()
+        If e.KeyValue = Keys.Enter Then TextBox3.Focus()
 
 
     End Sub
@@ -1003,7 +1002,7 @@ Public Class frmMain
 
     Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
 
-        If e.KeyValue = 13 Then TextBox4.Focus()
+        If e.KeyValue = Keys.Enter Then TextBox4.Focus()
 
 
     End Sub
@@ -1026,7 +1025,7 @@ Public Class frmMain
     End Sub
     Private Sub TextBox4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox4.KeyDown
 
-        If e.KeyValue = 13 Then TextBox1.Focus()
+        If e.KeyValue = Keys.Enter Then TextBox1.Focus()
 
     End Sub
 
@@ -1049,7 +1048,7 @@ Public Class frmMain
     End Sub
     Private Sub TextBox6_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox6.KeyDown
 
-        If e.KeyValue = 13 Then TextBox5.Focus()
+        If e.KeyValue = Keys.Enter Then TextBox5.Focus()
 
     End Sub
     Private Sub TextBox5_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox5.LostFocus
@@ -1070,7 +1069,7 @@ Public Class frmMain
     End Sub
     Private Sub TextBox5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox5.KeyDown
 
-        If e.KeyValue = 13 Then TextBox6.Focus()
+        If e.KeyValue = Keys.Enter Then TextBox6.Focus()
 
     End Sub
 
@@ -1090,7 +1089,7 @@ Public Class frmMain
     ''' </summary>
     Private Sub ComboBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox1.KeyDown
 
-        If e.KeyValue = 13 Then TextBox7.Focus()
+        If e.KeyValue = Keys.Enter Then TextBox7.Focus()
 
     End Sub
     ''' <summary>
@@ -1119,7 +1118,7 @@ Public Class frmMain
 
     Private Sub TextBox7_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox7.KeyDown
 
-        If e.KeyValue = 13 Then ComboBox3.Focus()
+        If e.KeyValue = Keys.Enter Then ComboBox3.Focus()
 
 
     End Sub
@@ -1145,7 +1144,7 @@ Public Class frmMain
 
     Private Sub ComboBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBox3.KeyDown
 
-        If e.KeyValue = 13 Then ComboBox1.Focus()
+        If e.KeyValue = Keys.Enter Then ComboBox1.Focus()
 
     End Sub
 
@@ -1173,7 +1172,7 @@ Public Class frmMain
     ''' </summary>
     Private Sub TextBox8_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox8.KeyDown
 
-        If e.KeyValue = 13 Then TextBox9.Focus()
+        If e.KeyValue = Keys.Enter Then TextBox9.Focus()
 
     End Sub
 
@@ -1194,7 +1193,7 @@ Public Class frmMain
 
     Private Sub TextBox9_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox9.KeyDown
 
-        If e.KeyValue = 13 Then TextBox10.Focus()
+        If e.KeyValue = Keys.Enter Then TextBox10.Focus()
 
     End Sub
 
@@ -1215,7 +1214,7 @@ Public Class frmMain
 
     Private Sub TextBox10_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox10.KeyDown
 
-        If e.KeyValue = 13 Then TextBox11.Focus()
+        If e.KeyValue = Keys.Enter Then TextBox11.Focus()
 
     End Sub
 
@@ -1237,7 +1236,7 @@ Public Class frmMain
 
     Private Sub TextBox11_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox11.KeyDown
 
-        If e.KeyValue = 13 Then TextBox12.Focus()
+        If e.KeyValue = Keys.Enter Then TextBox12.Focus()
 
     End Sub
 
@@ -1526,7 +1525,7 @@ Public Class frmMain
 
     Private Sub TextBox12_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox12.KeyDown
 
-        If e.KeyValue = 13 Then TextBox8.Focus()
+        If e.KeyValue = Keys.Enter Then TextBox8.Focus()
 
     End Sub
 
