@@ -20,7 +20,7 @@ Public Class CamModTests
     Private Shared Function Suche(ByVal ParamArray Maße() As String) As CamMod.frmMain
         Dim frm As New CamMod.frmMain
         Teil(Maße)
-        Rufe(frm, "Form1_Load", frm, EventArgs.Empty)
+        Rufe(frm, "frmMain_Load", frm, EventArgs.Empty)
         Klicke(frm.ToolBar1, frm.ToolBarButton2)
         Warte(frm)
         Return frm
@@ -45,7 +45,7 @@ Public Class CamModTests
         CamMod.RegistryOptions.SetTopMostMDI(True)
         CamMod.RegistryOptions.SetPosX(210)
         CamMod.RegistryOptions.SetPosY(120)
-        Rufe(frm, "Form1_Load", frm, EventArgs.Empty)
+        Rufe(frm, "frmMain_Load", frm, EventArgs.Empty)
         Assert.Equal("CAM Modeller / Einheit [mm]100.2.2.0", frm.Text)
         Assert.True(frm.RadioButton3.Checked)
         Assert.Equal(0.5, frm.Opacity, 2)

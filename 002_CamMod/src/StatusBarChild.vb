@@ -3,7 +3,7 @@ Public Class StatusBarChild
 
     Public ChildObject
 
-    Public ComboBox As StatusBar
+    Public StatusBar As StatusBar
     Public Panel As Integer
     Public Margin As Integer
 
@@ -23,7 +23,7 @@ Public Class StatusBarChild
         Dim R As RECT
         ' SB_GETRECT fills R with the rectangle of panel number Panel, in the status bar's client
         ' coordinates.
-        SendMessage(ComboBox.Handle.ToInt32, SB_GETRECT, Panel, R)
+        SendMessage(StatusBar.Handle.ToInt32, SB_GETRECT, Panel, R)
         ' ChildObject is untyped, so these members are bound late and it must expose Left, Top,
         ' Height and Width.
         With ChildObject
@@ -40,11 +40,11 @@ Public Class StatusBarChild
         '  Hold the child object (the control)..
         ChildObject = obj
         '  Hold the other stuff...
-        ComboBox = sb
+        StatusBar = sb
         Panel = intPanelNumber
         Margin = intMargin
         '  Now set the control's parent to the status bar
-        ChildObject.Parent = ComboBox
+        ChildObject.Parent = StatusBar
         '  Resize it to fit within the panel.
         Resize()
         ' Shown only after reparenting and fitting, so it appears already in place.

@@ -180,7 +180,7 @@ Public Class UpdateFunktionen
                         If objVars.Item(x).PrimaryLowerTolerance = ";;" Then objVars.Item(x).PrimaryLowerTolerance = "-0.000"
                     End Try
 
-                    test = CType(objVars.Item(x).PrimaryUpperTolerance, String)
+                    test = objVars.Item(x).PrimaryUpperTolerance
 
                     Try
                         q = Double.Parse("0,000", Globalization.NumberStyles.Float)
@@ -199,7 +199,7 @@ Public Class UpdateFunktionen
                         End If
                     End Try
 
-                    test = CType(objVars.Item(x).PrimaryLowerTolerance, String)
+                    test = objVars.Item(x).PrimaryLowerTolerance
                     Try
                         q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 1) = " " Then
@@ -217,7 +217,7 @@ Public Class UpdateFunktionen
 
                     ' The single-space strip above has already run, so up to three leading spaces
                     ' are removed in total. For example, "   0,1" becomes "  0,1" and then "0,1".
-                    test = CType(objVars.Item(x).PrimaryUpperTolerance, String)
+                    test = objVars.Item(x).PrimaryUpperTolerance
                     Try
                         q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 2) = "  " Then
@@ -233,7 +233,7 @@ Public Class UpdateFunktionen
                         End If
                     End Try
 
-                    test = CType(objVars.Item(x).PrimaryLowerTolerance, String)
+                    test = objVars.Item(x).PrimaryLowerTolerance
                     Try
                         q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 2) = "  " Then
@@ -249,7 +249,7 @@ Public Class UpdateFunktionen
                         End If
                     End Try
 
-                    test = CType(objVars.Item(x).PrimaryUpperTolerance, String)
+                    test = objVars.Item(x).PrimaryUpperTolerance
                     Try
                         q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         ' Right keeps everything after the sign, and "+0" is put back in front, so
@@ -267,7 +267,7 @@ Public Class UpdateFunktionen
                         End If
                     End Try
 
-                    test = CType(objVars.Item(x).PrimaryLowerTolerance, String)
+                    test = objVars.Item(x).PrimaryLowerTolerance
                     Try
                         q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         ' A lower tolerance written with "+" keeps its "+". Only the missing
@@ -285,7 +285,7 @@ Public Class UpdateFunktionen
                         End If
                     End Try
 
-                    test = CType(objVars.Item(x).PrimaryUpperTolerance, String)
+                    test = objVars.Item(x).PrimaryUpperTolerance
                     Try
                         q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 2) = "-," Then
@@ -301,7 +301,7 @@ Public Class UpdateFunktionen
                         End If
                     End Try
 
-                    test = CType(objVars.Item(x).PrimaryLowerTolerance, String)
+                    test = objVars.Item(x).PrimaryLowerTolerance
                     Try
                         q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 2) = "-," Then
@@ -317,7 +317,7 @@ Public Class UpdateFunktionen
                         End If
                     End Try
 
-                    test = CType(objVars.Item(x).PrimaryUpperTolerance, String)
+                    test = objVars.Item(x).PrimaryUpperTolerance
                     Try
                         q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         ' This cannot clash with the "-," rule above, because "--," has "-" as its
@@ -336,7 +336,7 @@ Public Class UpdateFunktionen
                         End If
                     End Try
 
-                    test = CType(objVars.Item(x).PrimaryLowerTolerance, String)
+                    test = objVars.Item(x).PrimaryLowerTolerance
                     Try
                         q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 3) = "--," Then
@@ -352,7 +352,7 @@ Public Class UpdateFunktionen
                         End If
                     End Try
 
-                    test = CType(objVars.Item(x).PrimaryUpperTolerance, String)
+                    test = objVars.Item(x).PrimaryUpperTolerance
                     Try
                         q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 3) = "++," Then
@@ -368,7 +368,7 @@ Public Class UpdateFunktionen
                         End If
                     End Try
 
-                    test = CType(objVars.Item(x).PrimaryLowerTolerance, String)
+                    test = objVars.Item(x).PrimaryLowerTolerance
                     Try
                         q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 3) = "++," Then
@@ -384,7 +384,7 @@ Public Class UpdateFunktionen
                         End If
                     End Try
 
-                    test = CType(objVars.Item(x).PrimaryUpperTolerance, String)
+                    test = objVars.Item(x).PrimaryUpperTolerance
                     Try
                         q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         ' Under the Try branch, both the sign and the dot are dropped and the
@@ -404,7 +404,7 @@ Public Class UpdateFunktionen
                         End If
                     End Try
 
-                    test = CType(objVars.Item(x).PrimaryLowerTolerance, String)
+                    test = objVars.Item(x).PrimaryLowerTolerance
 
                     Try
                         q = Double.Parse("0,000", Globalization.NumberStyles.Float)
@@ -421,7 +421,7 @@ Public Class UpdateFunktionen
                         End If
                     End Try
 
-                    test = CType(objVars.Item(x).PrimaryUpperTolerance, String)
+                    test = objVars.Item(x).PrimaryUpperTolerance
                     Try
                         q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 2) = "-." Then
@@ -437,7 +437,7 @@ Public Class UpdateFunktionen
                         End If
                     End Try
 
-                    test = CType(objVars.Item(x).PrimaryLowerTolerance, String)
+                    test = objVars.Item(x).PrimaryLowerTolerance
                     Try
                         q = Double.Parse("0,000", Globalization.NumberStyles.Float)
                         If Left(test, 2) = "-." Then

@@ -134,7 +134,7 @@ Public Class frmMain
 #End Region
 
 #Region "Load-Form"
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Sang As String
         Dim Part As String
         Dim SyBFarbe As String
@@ -169,7 +169,7 @@ Public Class frmMain
                 End
         End Select
 
-        Me.Text = "CAM Modeller " & "/" & " " & "Einheit" & " " & "[mm]" & "100.2.2.0"
+        Me.Text = Eigenschaften.TitelfrmMain & Eigenschaften.AssemblyVersion
         StatusBarPanel2.Text = ""
         sbcProgressBar = New StatusBarChild(ProgressBar1, StatusBar1, 1, 2)
         ProgressBar1.Value = 0
@@ -235,7 +235,7 @@ Public Class frmMain
         End If
 
         ' The context menu takes the radio texts because rows store this text in column 7 and
-        ' ListView1_MouseDown compares against it; the texts must stay identical.
+        ' ListViewEx1_MouseDown compares against it; the texts must stay identical.
         MnuItemOption_1.Text = RadioButton1.Text
         MnuItemOption_2.Text = RadioButton2.Text
         MnuItemOption_3.Text = RadioButton3.Text
@@ -332,7 +332,6 @@ Public Class frmMain
     Private Sub mnuVordergrundAnsicht_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuVordergrundAnsicht.Click
         ' The new state is saved to the registry before it is applied to the window.
         mnuVordergrundAnsicht.Checked = Not (mnuVordergrundAnsicht.Checked)
-        mnuVordergrundAnsicht.Checked = mnuVordergrundAnsicht.Checked
         RegistryOptions.SetTopMostMDI(mnuVordergrundAnsicht.Checked)
         Me.TopMost = mnuVordergrundAnsicht.Checked
     End Sub
@@ -415,7 +414,7 @@ Public Class frmMain
 
                 messageText = messageText + "Speichern Sie die geöffnete Datei." _
                               + "     "
-                MsgBox(messageText, 64, "Error")
+                MsgBox(messageText, MsgBoxStyle.Information, "Error")
 
                 Aus()
             End If
@@ -643,10 +642,9 @@ Public Class frmMain
 #End Region
 
 #Region "Listview"
-    Private Sub ListView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListViewEx1.MouseDown
+    Private Sub ListViewEx1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListViewEx1.MouseDown
         If ListViewEx1.Items.Count() > 0 Then
-            Dim objListView As New ListView
-            objListView = sender
+            Dim objListView As ListView = sender
             If e.Button = MouseButtons.Right Then
 
                 ListViewEx1.ContextMenu = ContextMenuRechenotionen
@@ -700,7 +698,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub ListView1_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles ListViewEx1.ItemCheck
+    Private Sub ListViewEx1_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles ListViewEx1.ItemCheck
 
         ' ItemCheck is raised before the state changes, so Checked still holds the old value; that
         ' is why the colours look inverted.
@@ -708,9 +706,6 @@ Public Class frmMain
             ListViewEx1.Items.Item(e.Index).BackColor = Color.Lavender
         Else
             ListViewEx1.Items.Item(e.Index).BackColor = Color.White
-            If (ListViewEx1.CheckedItems.Count() = 1) Then
-
-            End If
         End If
     End Sub
 
@@ -764,70 +759,70 @@ Public Class frmMain
         ' The registry stores a percent and Opacity takes a fraction; for example, 90 becomes 0.9.
         RegistryOptions.SetOpacity(100)
         ' Applies to the active form, which is this one when its own menu was clicked.
-        Form.ActiveForm.Opacity = CDbl(1)
+        Form.ActiveForm.Opacity = 1.0
         Me.Refresh()
     End Sub
     Private Sub MenuItemOpacity90_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemOpacity90.Click
         MenuItemOpacity_Aus()
         MenuItemOpacity90.Checked = True
         RegistryOptions.SetOpacity(90)
-        Form.ActiveForm.Opacity = CDbl(0.9)
+        Form.ActiveForm.Opacity = 0.9
         Me.Refresh()
     End Sub
     Private Sub MenuItemOpacity80_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemOpacity80.Click
         MenuItemOpacity_Aus()
         MenuItemOpacity80.Checked = True
         RegistryOptions.SetOpacity(80)
-        Form.ActiveForm.Opacity = CDbl(0.8)
+        Form.ActiveForm.Opacity = 0.8
         Me.Refresh()
     End Sub
     Private Sub MenuItemOpacity70_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemOpacity70.Click
         MenuItemOpacity_Aus()
         MenuItemOpacity70.Checked = True
         RegistryOptions.SetOpacity(70)
-        Form.ActiveForm.Opacity = CDbl(0.7)
+        Form.ActiveForm.Opacity = 0.7
         Me.Refresh()
     End Sub
     Private Sub MenuItemOpacity60_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemOpacity60.Click
         MenuItemOpacity_Aus()
         MenuItemOpacity60.Checked = True
         RegistryOptions.SetOpacity(60)
-        Form.ActiveForm.Opacity = CDbl(0.6)
+        Form.ActiveForm.Opacity = 0.6
         Me.Refresh()
     End Sub
     Private Sub MenuItemOpacity50_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemOpacity50.Click
         MenuItemOpacity_Aus()
         MenuItemOpacity50.Checked = True
         RegistryOptions.SetOpacity(50)
-        Form.ActiveForm.Opacity = CDbl(0.5)
+        Form.ActiveForm.Opacity = 0.5
         Me.Refresh()
     End Sub
     Private Sub MenuItemOpacity40_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemOpacity40.Click
         MenuItemOpacity_Aus()
         MenuItemOpacity40.Checked = True
         RegistryOptions.SetOpacity(40)
-        Form.ActiveForm.Opacity = CDbl(0.4)
+        Form.ActiveForm.Opacity = 0.4
         Me.Refresh()
     End Sub
     Private Sub MenuItemOpacity30_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemOpacity30.Click
         MenuItemOpacity_Aus()
         MenuItemOpacity30.Checked = True
         RegistryOptions.SetOpacity(30)
-        Form.ActiveForm.Opacity = CDbl(0.3)
+        Form.ActiveForm.Opacity = 0.3
         Me.Refresh()
     End Sub
     Private Sub MenuItemOpacity20_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemOpacity20.Click
         MenuItemOpacity_Aus()
         MenuItemOpacity20.Checked = True
         RegistryOptions.SetOpacity(20)
-        Form.ActiveForm.Opacity = CDbl(0.2)
+        Form.ActiveForm.Opacity = 0.2
         Me.Refresh()
     End Sub
     Private Sub MenuItemOpacity10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemOpacity10.Click
         MenuItemOpacity_Aus()
         MenuItemOpacity10.Checked = True
         RegistryOptions.SetOpacity(10)
-        Form.ActiveForm.Opacity = CDbl(0.1)
+        Form.ActiveForm.Opacity = 0.1
         Me.Refresh()
     End Sub
 
@@ -902,7 +897,6 @@ Public Class frmMain
             ' rcNormalPosition is the restored position in workspace coordinates, which differ
             ' from screen coordinates when a taskbar sits at the top or left. Form_Load reads it
             ' back into Left and Top, so the work area's offset on its screen is added.
-            Me.rectan = wp.rcNormalPosition
             Me.rectan = wp.rcNormalPosition
             RegistryOptions.SetPosX(Me.rectan.Left_Renamed + Screen.GetWorkingArea(Me).Left - Screen.GetBounds(Me).Left)
             RegistryOptions.SetPosY(Me.rectan.Top_Renamed + Screen.GetWorkingArea(Me).Top - Screen.GetBounds(Me).Top)
