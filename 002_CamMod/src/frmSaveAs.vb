@@ -10,7 +10,7 @@ Partial Public Class frmSaveAs
     Dim objVar As SolidEdgeFramework.variable
     Dim objVariables As SolidEdgeFramework.Variables
     Dim objVars As SolidEdgeFramework.VariableList
-    Dim TypTXT As String, h1 As Short, h2 As Short, fh As Short, fw As Short, Bt As Short
+    Dim TypTXT As String, ButtonTopExport As Short, FormHeightExport As Short, FormHeightPart As Short, fw As Short, ButtonTopPart As Short
     Dim objDocuments As SolidEdgeFramework.Documents
     Dim objModelLinks As SolidEdgeDraft.ModelLinks
     Dim objModelLink As SolidEdgeDraft.ModelLink
@@ -53,22 +53,22 @@ Partial Public Class frmSaveAs
         Me.Top = GetPosY()
         Me.Left = GetPosX()
 
-        ' Only 96 and 120 are handled. Any other value leaves h1, h2, fh and Bt at zero, so the
-        ' buttons and form height below get zero.
+        ' Only 96 and 120 are handled. Any other value leaves the button tops and form heights for
+        ' a part copy and an export at zero, so the buttons and form height below get zero.
         Select Case Eigenschaften.logPix
             Case 96
-                h1 = 141
-                h2 = 202
+                ButtonTopExport = 141
+                FormHeightExport = 202
                 fw = 1
-                fh = 387
-                Bt = 327
+                FormHeightPart = 387
+                ButtonTopPart = 327
                 RichTextBox1.Height = 182
             Case 120
-                h1 = 152
-                h2 = 224
+                ButtonTopExport = 152
+                FormHeightExport = 224
                 fw = 1
-                fh = 450
-                Bt = 377
+                FormHeightPart = 450
+                ButtonTopPart = 377
                 RichTextBox1.Height = 222
         End Select
 
@@ -120,42 +120,42 @@ Partial Public Class frmSaveAs
             Case 1
                 RichTextBox1.Visible = True
                 Label2.Visible = True
-                Button1.Top = Bt
-                Button2.Top = Bt
-                Button3.Top = Bt
-                Me.Height = fh
+                Button1.Top = ButtonTopPart
+                Button2.Top = ButtonTopPart
+                Button3.Top = ButtonTopPart
+                Me.Height = FormHeightPart
                 Me.Text = "Save as Part-Dokument (*.par)"
             Case 2
                 RichTextBox1.Visible = False
                 Label2.Visible = False
-                Button1.Top = h1
-                Button2.Top = h1
-                Button3.Top = h1
-                Me.Height = h2
+                Button1.Top = ButtonTopExport
+                Button2.Top = ButtonTopExport
+                Button3.Top = ButtonTopExport
+                Me.Height = FormHeightExport
                 Me.Text = "Save as IGES-Dokument (*.igs)"
             Case 3
                 RichTextBox1.Visible = False
                 Label2.Visible = False
-                Button1.Top = h1
-                Button2.Top = h1
-                Button3.Top = h1
-                Me.Height = h2
+                Button1.Top = ButtonTopExport
+                Button2.Top = ButtonTopExport
+                Button3.Top = ButtonTopExport
+                Me.Height = FormHeightExport
                 Me.Text = "Save as ACIS-Dokument (*.sat)"
             Case 4
                 RichTextBox1.Visible = False
                 Label2.Visible = False
-                Button1.Top = h1
-                Button2.Top = h1
-                Button3.Top = h1
-                Me.Height = h2
+                Button1.Top = ButtonTopExport
+                Button2.Top = ButtonTopExport
+                Button3.Top = ButtonTopExport
+                Me.Height = FormHeightExport
                 Me.Text = "Save as STEP-Dokumenz (*.stp)"
             Case 5
                 RichTextBox1.Visible = False
                 Label2.Visible = False
-                Button1.Top = h1
-                Button2.Top = h1
-                Button3.Top = h1
-                Me.Height = h2
+                Button1.Top = ButtonTopExport
+                Button2.Top = ButtonTopExport
+                Button3.Top = ButtonTopExport
+                Me.Height = FormHeightExport
                 Me.Text = "Save as Parasolid-Dokument (*.x_t)"
         End Select
 
